@@ -1,0 +1,480 @@
+Public Class frmSalesreturn
+    Private ComboColumn1 As DataGridViewComboBoxCell
+    Private _Languagedisplay As String
+    Private i As Integer
+    Private Sub txtinvoice_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtinvoice.KeyDown
+        ' Key 13 is Enter, which submits the same way the OK button does.
+        If e.KeyCode = 13 Then
+            Submit_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
+
+    End Sub
+
+    Private Sub btnhome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnhome.Click
+        Me.Close()
+        Show_Form(frmMemberHomepage)
+    End Sub
+
+    Private Sub Submit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Submit.Click
+        ' checkinvoice reports its own errors in lblerror, so nothing further is shown here.
+        Try
+            checkinvoice()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub frmSalesreturn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        CenterInParent(Me)
+        ' The grid disallows user-added rows, and fillcombos binds only the last row, so a row
+        ' must exist before the call.
+        Dim row As New DataGridViewRow()
+        gdearn.Rows.Add(row)
+        fillcombos()
+    End Sub
+    Public Sub CenterInParent(ByRef frm)
+        ' Centres the form in its parent, clamped at 0 so a form larger than its parent is not
+        ' pushed off the top or left. For example, a parent 800 wide and a form 500 wide give Left
+        ' = 150. The form must have a parent when it loads.
+        frm.Left = Higher((frm.Parent.ClientSize.Width - frm.Width) / 2, 0)
+        frm.Top = Higher((frm.Parent.ClientSize.Height - frm.Height) / 2, 0)
+    End Sub
+    Public Function Higher(ByRef x, ByRef y)
+        Higher = IIf(x > y, x, y)
+    End Function
+
+    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+
+    End Sub
+
+    Private Sub AddParameter(ByVal name As String, ByVal value As Object)
+        ' Every call adds to whichever command was created last, so the command must be built
+        ' before its parameters. Nothing is sent as an empty string.
+        command.Parameters.AddWithValue(name, If(value Is Nothing, "", value))
+    End Sub
+
+    Private Sub checkinvoice()
+        Try
+            Dim total As Integer = 0
+            Dim total2 As Integer = 0
+            lblerror.Visible = False
+            lblerror.Text = ""
+            ' An unselected combo cell holds Nothing, which compares equal to 0, so empty product
+            ' or size cells are caught here.
+            For a = 0 To gdearn.Rows.Count - 1
+                If gdearn.Rows(a).Cells(0).Value = 0 Then
+                    lblerror.Visible = True
+                    lblerror.Text = "Select a valid product / " & vbCrLf & "حدد المنتج الصالح"
+                    Exit Sub
+                End If
+                If gdearn.Rows(a).Cells(1).Value = 0 Then
+                    lblerror.Visible = True
+                    lblerror.Text = "Select a product size / " & vbCrLf & " حدد حجم المنتج"
+                    Exit Sub
+                End If
+                If gdearn.Rows(a).Cells(2).Value = 0 Then
+                    lblerror.Visible = True
+                    lblerror.Text = "Enter the quantity to be returned / " & vbCrLf & " ادخل الكميه التي يمكن استرجاعها "
+                    Exit Sub
+                End If
+            Next
+            ' A duplicate is the same product and the same size. The same product in a different
+            ' size is allowed.
+            For a = 0 To gdearn.Rows.Count - 1
+                For b = a + 1 To gdearn.Rows.Count - 1
+                    If gdearn.Rows(a).Cells(0).Value = gdearn.Rows(b).Cells(0).Value And gdearn.Rows(a).Cells(1).Value = gdearn.Rows(b).Cells(1).Value Then
+                        lblerror.Visible = True
+                        lblerror.Text = "Product selected multiple times / " & vbCrLf & " اختيار المنتج عدة مرات "
+                        Exit Sub
+                    End If
+                Next
+            Next
+
+            Dim dtMem As DataTable
+            Dim total1 As Double = 0
+            Dim total3 As Double = 0
+            ' The balance is the sum of all redeemable entries for the member, so earlier returns
+            ' (negative rows) already reduce it.
+            strsql = "select sum(thm_redeemablepoints) from t_Earnpointsmaster where THM_MMID=@mmid"
+            command = New SqlClient.SqlCommand(strsql, GetConnection)
+            AddParameter("@mmid", memberid)
+            adapter.SelectCommand = command
+            dtMem = New DataTable()
+            adapter.Fill(dtMem)
+            If dtMem.Rows.Count > 0 Then
+                If Not IsDBNull(dtMem.Rows(0).Item(0)) Then
+                    total1 = dtMem.Rows(0).Item(0)
+                Else
+                    total1 = 0
+                End If
+            End If
+            GetConnection.Close()
+            ' A member with no entries gets a null sum, which becomes 0 here and is refused before
+            ' any item is priced.
+            If total1 <= 0 Then
+                lblerror.Visible = True
+                lblerror.Text = "Available points not sufficient / " & vbCrLf & "النقاط المتاحه ليست كافيه "
+                Exit Sub
+            End If
+
+            TransNo = ""
+            ' One transaction id is shared by every row inserted for this return. The text of Now
+            ' follows the current culture's date format.
+            TransNo = shopno & "-" & Now
+            total3 = 0
+            ' First pass only checks; nothing is inserted until every row is priced and the
+            ' running sum fits the balance. For example, with a balance of 50, rows of 2 x 10 and
+            ' 3 x 15 reach 20 and then 65, so the return is refused. A row with no price row, or a
+            ' null price, leaves the screen with no message.
+            For i As Integer = 0 To gdearn.Rows.Count - 1
+                Dim total4 As Double = 0
+                Dim dtPoint As DataTable
+                strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
+                command = New SqlClient.SqlCommand(strsql, GetConnection)
+                AddParameter("@item", gdearn.Rows(i).Cells(0).Value)
+                AddParameter("@itemsize", gdearn.Rows(i).Cells(1).Value)
+                AddParameter("@city", cityid)
+                AddParameter("@tier", tierstatus)
+                adapter.SelectCommand = command
+                dtPoint = New DataTable()
+                adapter.Fill(dtPoint)
+                GetConnection.Close()
+                If dtPoint.Rows.Count > 0 Then
+                    If Not IsDBNull(dtPoint.Rows(0).Item(0)) Then
+                        total3 = total3 + (dtPoint.Rows(0).Item(0) * gdearn.Rows(i).Cells(2).Value)
+                        If total1 < total3 Then
+                            lblerror.Visible = True
+                            lblerror.Text = "Available points not sufficient / " & vbCrLf & "النقاط المتاحه ليست كافيه "
+                            Exit Sub
+                        End If
+                    Else
+                        Exit Sub
+                    End If
+                Else
+                    Exit Sub
+                End If
+
+            Next
+            For i As Integer = 0 To gdearn.Rows.Count - 1
+                Dim dtPoint As DataTable
+                Dim ItemNormal As Integer = 0
+                Dim ItemBonus As Integer = 0
+                Dim ItemTotal As Integer = 0
+                strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
+                command = New SqlClient.SqlCommand(strsql, GetConnection)
+                AddParameter("@item", gdearn.Rows(i).Cells(0).Value)
+                AddParameter("@itemsize", gdearn.Rows(i).Cells(1).Value)
+                AddParameter("@city", cityid)
+                AddParameter("@tier", tierstatus)
+                adapter.SelectCommand = command
+                dtPoint = New DataTable()
+                adapter.Fill(dtPoint)
+                GetConnection.Close()
+                ItemBonus = 0
+                ItemNormal = 0
+                ' Points are booked negative. For example, a quantity of 3 at 10 points each gives
+                ' -30. Rows(0) is read without a check because the first pass already exits unless
+                ' every grid row found a non-null points value.
+                ItemTotal = -1 * gdearn.Rows(i).Cells(2).Value * dtPoint.Rows(0)("points")
+                strsql = "insert into t_Earnpointsmaster (THM_DT,THM_NORMALPOINTS,THM_SHOPNO,THM_INVNO,THM_USER,THM_QTY, THM_ITEM,THM_BONUSPOINTS,THM_TOTALPOINTS,THM_ITEMPOINT,THM_MMID,THM_REDEEMABLEPOINTS,THM_CAMPID,THM_ITEMSIZE,THM_TRANSID,THM_TRANSTYPE) values (@dt,@normal,@shopno,'',@user,@qty,@item,"
+                ' Bonus is always 0 here, so the total and redeemable values equal the normal
+                ' value. In the example above, each is -30.
+                ItemNormal = ItemTotal + ItemBonus
+                strsql = strsql & "@bonus,@total,@itempoint,@mmid,@redeem,'0',@itemsize,@transid,'R')"
+                command = New SqlClient.SqlCommand(strsql, GetConnection)
+                AddParameter("@dt", CStr(Now))
+                AddParameter("@normal", ItemTotal)
+                AddParameter("@shopno", shopno)
+                AddParameter("@user", userid)
+                ' The quantity is stored negative, matching the negative points on the same row.
+                AddParameter("@qty", -1 * gdearn.Rows(i).Cells(2).Value)
+                AddParameter("@item", gdearn.Rows(i).Cells(0).Value)
+                AddParameter("@bonus", ItemBonus)
+                AddParameter("@total", ItemNormal)
+                AddParameter("@itempoint", dtPoint.Rows(0)("points"))
+                AddParameter("@mmid", memberid)
+                AddParameter("@redeem", ItemNormal)
+                AddParameter("@itemsize", gdearn.Rows(i).Cells(1).Value)
+                AddParameter("@transid", TransNo)
+                command.ExecuteNonQuery()
+
+            Next
+            Dim dt1 As DataTable
+            Dim total23 As Double = 0
+            ''*****updating the m/s record *******
+            strsql = "select sum(THM_NORMALPOINTS),sum(THM_BONUSPOINTS),sum(THM_TOTALPOINTS),sum(THM_REDEEMABLEPOINTS) from t_Earnpointsmaster where THM_MMID=@mmid"
+            command = New SqlClient.SqlCommand(strsql, GetConnection)
+            AddParameter("@mmid", memberid)
+            adapter.SelectCommand = command
+            dt1 = New DataTable()
+            adapter.Fill(dt1)
+            GetConnection.Close()
+            strsql = "update t_MemberMaster set MM_TotNormalpoints=@normal,MM_TotBonusPoints=@bonus,MM_TotPointsEarned=@earned,MM_RemainingPoints=@remaining where MM_ID=@mmid"
+            command = New SqlClient.SqlCommand(strsql, GetConnection)
+            AddParameter("@normal", dt1.Rows(0).Item(0))
+            AddParameter("@bonus", dt1.Rows(0).Item(1))
+            AddParameter("@earned", dt1.Rows(0).Item(2))
+            AddParameter("@remaining", dt1.Rows(0).Item(3))
+            AddParameter("@mmid", memberid)
+            command.ExecuteNonQuery()
+            ' The form closes before the confirmation screen opens, so a failed step above keeps
+            ' the form open with the error shown.
+            Me.Close()
+            Show_Form(frmsalesreturnconfirmed)
+        Catch ex As Exception
+            lblerror.Visible = True
+            lblerror.Text = ex.Message
+        End Try
+    End Sub
+
+    '***** CELL CONTENT CLICK ****
+    Private Sub gdearn_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gdearn.CellContentClick
+        Try
+            lblerror.Text = ""
+            If gdearn.Rows.Count > 0 Then
+                If gdearn.Rows.Count > 1 Then
+                    ' Column 7 is the X (delete) button. Removing the only row replaces it with a
+                    ' fresh bound row, so the grid never ends up empty.
+                    If e.ColumnIndex = 7 Then
+                        gdearn.Rows.RemoveAt(e.RowIndex)
+                    End If
+                ElseIf gdearn.Rows.Count = 1 And e.ColumnIndex = 7 Then
+                    gdearn.Rows.Clear()
+                    Dim row As New DataGridViewRow()
+                    gdearn.Rows.Add(row)
+                    fillcombos()
+                End If
+            End If
+
+            ' Column 6 is the "+" button. A row is added only from the last row, and only once
+            ' product, size and quantity are set and the pair is not already used.
+            If e.ColumnIndex = 6 Then
+                Dim a As Integer = 0
+                If gdearn.CurrentRow.Index = gdearn.Rows.Count - 1 Then
+                    If gdearn.CurrentRow.Cells(0).Value <> 0 And gdearn.CurrentRow.Cells(1).Value <> 0 And gdearn.CurrentRow.Cells(2).Value <> "" Then
+                        For a = 0 To gdearn.Rows.Count - 1
+                            If a <> gdearn.CurrentRow.Index Then
+                                If gdearn.CurrentRow.Cells(0).Value = gdearn.Rows(a).Cells(0).Value And gdearn.CurrentRow.Cells(1).Value = gdearn.Rows(a).Cells(1).Value Then
+                                    lblerror.Visible = True
+                                    lblerror.Text = "Product selected multiple times / " & vbCrLf & "اختيار المنتج عدة مرات"
+                                    Exit Sub
+                                End If
+                            End If
+                        Next
+                        Dim row As New DataGridViewRow
+                        gdearn.Rows.Add(row)
+                        fillcombos()
+                        gdearn.CurrentCell = gdearn.Item(0, gdearn.Rows.Count - 1)
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Binds the product and size lists of the last grid row only, so each added row needs its own
+    ''' call. The display column follows the current language.
+    ''' </summary>
+    Private Sub fillcombos()
+        Dim dtt As DataTable
+        Dim dtS As DataTable
+        Try
+            ' Order by 2 sorts on the table's second column.
+            strsql = "select * from " & itemtablename & " WHERE ACTIVE='Y' order by 2 "
+            command = New SqlClient.SqlCommand(strsql, GetConnection)
+            adapter.SelectCommand = command
+            dtt = New DataTable
+            adapter.Fill(dtt)
+            Dim a As Integer = gdearn.Rows.Count - 1
+
+            Dim colCombo = DirectCast(gdearn.Rows(a).Cells(0), DataGridViewComboBoxCell)
+            If dtt.Rows.Count > 0 Then
+                colCombo.DataSource = dtt
+                If _Languagedisplay = "Arabic" Then
+                    colCombo.DisplayMember = "item_name_Arabic"
+                Else
+                    colCombo.DisplayMember = "item_name"
+                End If
+                colCombo.ValueMember = "item_id"
+            End If
+            strsql = "select * from t_Itemsize order by 2"
+            command = New SqlClient.SqlCommand(strsql, GetConnection)
+            adapter.SelectCommand = command
+            dtS = New DataTable
+            adapter.Fill(dtS)
+
+            a = gdearn.Rows.Count - 1
+
+            ComboColumn1 = DirectCast(gdearn.Rows(a).Cells(1), DataGridViewComboBoxCell)
+            If dtS.Rows.Count > 0 Then
+                ComboColumn1.DataSource = dtS
+                If _Languagedisplay = "Arabic" Then
+                    ComboColumn1.DisplayMember = "Sizename_Arabic"
+                Else
+                    ComboColumn1.DisplayMember = "Sizename"
+                End If
+                ComboColumn1.ValueMember = "id"
+            End If
+            GetConnection.Close()
+        Catch ex As Exception
+            lblerror.Text = ex.Message
+        End Try
+
+    End Sub
+
+
+    Private Sub txtinvoice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtinvoice.TextChanged
+
+    End Sub
+
+    Private Sub gdearn_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gdearn.CellEnter
+        ''* code to change the size based on item selection *****
+
+        Try
+            Dim dtsize, dtsize1, dtsize2 As DataTable
+            dtsize = New DataTable
+            If gdearn.CurrentCell.ColumnIndex = 1 Then
+                If gdearn.CurrentRow.Cells(0).Value <> 0 Then
+                    ''******getting size info from product master table***
+                    strsql = "select item_size from " & itemtablename & " where item_id=@item"
+                    command = New SqlClient.SqlCommand(strsql, GetConnection)
+                    AddParameter("@item", gdearn.CurrentRow.Cells(0).Value)
+                    adapter.SelectCommand = command
+
+                    adapter.Fill(dtsize)
+                    GetConnection.Close()
+                    If Not IsDBNull(dtsize.Rows(0).Item(0)) Then
+                        ' An item_size of "0" offers every size. Any other value limits the list
+                        ' to sizes with that size indication.
+                        If dtsize.Rows(0).Item(0) = "0" Then
+
+                            strsql = "select * from t_Itemsize order by 2"
+                            command = New SqlClient.SqlCommand(strsql, GetConnection)
+                            adapter.SelectCommand = command
+                            dtsize1 = New DataTable
+                            adapter.Fill(dtsize1)
+                            i = gdearn.Rows.Count - 1
+
+                            ComboColumn1 = DirectCast(gdearn.Rows(i).Cells(1), DataGridViewComboBoxCell)
+                            ' The old list is cleared first, so an empty query result leaves no
+                            ' stale sizes to pick.
+                            ComboColumn1.DataSource = Nothing
+
+                            If dtsize1.Rows.Count > 0 Then
+
+                                ComboColumn1.DataSource = dtsize1
+                                If _Languagedisplay = "Arabic" Then
+                                    ComboColumn1.DisplayMember = "Sizename_Arabic"
+                                Else
+                                    ComboColumn1.DisplayMember = "Sizename"
+                                End If
+                                ComboColumn1.ValueMember = "id"
+                            End If
+                            GetConnection.Close()
+                        Else
+                            strsql = "select * from t_Itemsize where sizeindication=@sizeindication"
+                            command = New SqlClient.SqlCommand(strsql, GetConnection)
+                            AddParameter("@sizeindication", dtsize.Rows(0).Item(0))
+                            adapter.SelectCommand = command
+                            dtsize2 = New DataTable
+                            adapter.Fill(dtsize2)
+                            i = gdearn.Rows.Count - 1
+
+                            ComboColumn1 = DirectCast(gdearn.Rows(i).Cells(1), DataGridViewComboBoxCell)
+                            ComboColumn1.DataSource = Nothing
+                            If dtsize2.Rows.Count > 0 Then
+                                ComboColumn1.DataSource = dtsize2
+                                If _Languagedisplay = "Arabic" Then
+                                    ComboColumn1.DisplayMember = "Sizename_Arabic"
+                                Else
+                                    ComboColumn1.DisplayMember = "Sizename"
+                                End If
+                                ComboColumn1.ValueMember = "id"
+                            End If
+                            GetConnection.Close()
+                        End If
+                    End If
+                End If
+            End If
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Handling this event, even with an empty body, stops the grid from showing its default error
+    ''' dialog for cell value errors.
+    ''' </summary>
+    Private Sub gdearn_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles gdearn.DataError
+
+    End Sub
+
+    Private Sub gdearn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gdearn.KeyDown
+        Try
+            Dim a As Integer = 0
+            lblerror.Visible = False
+            lblerror.Text = ""
+            ' Keys 13 and 9 are Enter and Tab. A new row is added only when leaving the Qty column
+            ' (index 2) of the last row.
+            If e.KeyCode = 13 Or e.KeyCode = 9 Then
+                If gdearn.CurrentRow.Index = gdearn.Rows.Count - 1 Then
+                    If gdearn.CurrentRow.Cells(0).Value <> 0 And gdearn.CurrentRow.Cells(1).Value <> 0 And gdearn.CurrentRow.Cells(2).Value <> "" And gdearn.CurrentCell.ColumnIndex = 2 Then
+                        For a = 0 To gdearn.Rows.Count - 1
+                            If a <> gdearn.CurrentRow.Index Then
+                                If gdearn.CurrentRow.Cells(0).Value = gdearn.Rows(a).Cells(0).Value And gdearn.CurrentRow.Cells(1).Value = gdearn.Rows(a).Cells(1).Value Then
+                                    lblerror.Visible = True
+                                    lblerror.Text = "Product selected mutiple times / " & vbCrLf & " اختيار المنتج عدة مرات"
+                                    Exit Sub
+                                End If
+                            End If
+                        Next
+                        ' Marking the key handled stops the grid's own Enter or Tab move, which
+                        ' would otherwise fight the move to the new row's first cell.
+                        e.Handled = True
+                        Dim row As New DataGridViewRow()
+                        gdearn.Rows.Add(row)
+                        fillcombos()
+                        gdearn.CurrentCell = gdearn.Item(0, gdearn.Rows.Count - 1)
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+    Private Sub btnhome_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnhome.MouseHover
+        ToolTip1.SetToolTip(btnhome, "Home")
+    End Sub
+    ''' <summary>
+    ''' The grid is cleared because display members are set only when rows are bound. Any rows
+    ''' already entered are lost when the language changes.
+    ''' </summary>
+    Private Sub ButtonLang_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLang.Click
+        If Me._Languagedisplay = "Arabic" Then
+            Me._Languagedisplay = "English"
+        Else
+            Me._Languagedisplay = "Arabic"
+        End If
+        If Me.ButtonLang.Text.Contains("Arabic") Then
+            Me.ButtonLang.Text = "English"
+        Else
+            Me.ButtonLang.Text = "Arabic" & vbCrLf & "العربية"
+        End If
+
+        gdearn.Rows.Clear()
+        Dim row As New DataGridViewRow()
+        gdearn.Rows.Add(row)
+        fillcombos()
+
+    End Sub
+
+    Private Sub lblerror_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblerror.Click
+
+    End Sub
+End Class
