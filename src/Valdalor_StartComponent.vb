@@ -69,17 +69,15 @@ Public Class Valdalor_StartComponent
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Try
             NotifyIcon1.Visible = False
-            ' Application.Exit sits inside the Try, so a failed update leaves the program running
-            ' with its tray icon already hidden.
             strsql = "update t_User_New set loginstatus=Null,loginchecktime=null where Userid=@userid"
             command = New SqlClient.SqlCommand(strsql, GetConnection)
             command.Parameters.AddWithValue("@userid", CStr(userid))
             command.ExecuteNonQuery()
             command.Dispose()
             GetConnection.Close()
-            Application.Exit()
         Catch ex As Exception
         End Try
+        Application.Exit()
     End Sub
     Shared Sub main()
         Dim s As String
@@ -90,9 +88,8 @@ Public Class Valdalor_StartComponent
 
                 Case "/u"
                     Dim pckguri As String
-                    ' An argument "/u" with no "=" makes index 1 throw, and a path containing "="
-                    ' is cut short at it.
-                    pckguri = s.Split(New Char() {"="c})(1)
+                    ' An argument "/u" with no "=" makes index 1 throw.
+                    pckguri = s.Split(New Char() {"="c}, 2)(1)
 
                     Dim SysPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System)
 

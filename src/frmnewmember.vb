@@ -156,20 +156,16 @@ Public Class frmnewmember
     Private Sub submitfunction()
         Try
             cardno = txtcardfirstpart.Text
-            ' MAX compares the six-character suffixes as strings. The result is then added to as a
-            ' number, so leading zeros are lost: "000123" gives 124, and the card becomes the
-            ' prefix followed by "124".
+            ' MAX compares the six-character suffixes as strings; the next number keeps six digits,
+            ' so "000123" gives "000124".
             strsql = "select MAX(right(mm_cardno,6)) as maxno from t_membermaster "
             command = New SqlCommand(strsql, GetConnection)
             adapter.SelectCommand = command
             Dim dt1 As New DataTable
             adapter.Fill(dt1)
             GetConnection.Close()
-            ' With no members in the table, MAX returns NULL and the card number is the prefix
-            ' alone.
-            If Not IsDBNull(dt1.Rows(0).Item(0)) Then
-                cardno = cardno + (dt1.Rows(0).Item(0) + 1).ToString
-            End If
+            ' With no members in the table, MAX returns NULL and the first card ends in "000001".
+            cardno = cardno + (Val(dt1.Rows(0).Item(0).ToString) + 1).ToString("000000")
             strsql = "insert into t_MemberMaster(mm_name,mm_mobile,mm_nationality,mm_language,mm_enrolldate,mm_Cardno,mm_shopno,MM_EntrolledBy) values (@name,@mobile,@nationality,@language,getdate(),@cardno,@shopno,@userid)"
             command = New SqlCommand(strsql, GetConnection)
             ' Names are saved in proper case, so "JOHN smith" becomes "John Smith".

@@ -16,6 +16,25 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=Valdalor;User ID=sa;Password=Valdalor1;Encrypt=False")>  _
+        Public ReadOnly Property ValdalorConnectionString() As String
+            Get
+                Return CType(Me("ValdalorConnectionString"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://203.0.113.10")>  _
+        Public ReadOnly Property PortalAddress() As String
+            Get
+                Return CType(Me("PortalAddress"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
