@@ -171,7 +171,7 @@ Public Class frmLogin
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
 
-        Dim url As String = "http://203.0.113.10/referralportal/Termsnconditions_Master.aspx"
+        Dim url As String = My.Settings.PortalAddress & "/referralportal/Termsnconditions_Master.aspx"
         System.Diagnostics.Process.Start(url)
     End Sub
 

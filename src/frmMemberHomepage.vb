@@ -322,7 +322,7 @@ Public Class frmMemberHomepage
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Try
-            Dim smsurl As String = "http://203.0.113.10/referral/Referralpage.aspx?shopid=" & shopno & "&memberid=" & memberid
+            Dim smsurl As String = My.Settings.PortalAddress & "/referral/Referralpage.aspx?shopid=" & shopno & "&memberid=" & memberid
             ' Process.Start opens the link with the system's default handler. Any failure is
             ' swallowed, so the click does nothing.
             System.Diagnostics.Process.Start(smsurl)

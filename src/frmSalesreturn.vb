@@ -56,6 +56,28 @@ Public Class frmSalesreturn
         command.Parameters.AddWithValue(name, If(value Is Nothing, "", value))
     End Sub
 
+    ''' <summary>
+    ''' The id that a product (column 0) or size (column 1) cell stands for. Under .NET a combo
+    ''' cell's value is already the id (ValueMember); Mono's combo cells keep the picked name
+    ''' (DisplayMember), at times its DataRowView, so the id is looked up in the cell's list. An
+    ''' empty cell, or a name not in the list, gives Nothing, which compares equal to 0.
+    ''' </summary>
+    Friend Shared Function CellId(ByVal row As DataGridViewRow, ByVal column As Integer) As Object
+        Dim cell = DirectCast(row.Cells(column), DataGridViewComboBoxCell)
+        Dim list = TryCast(cell.DataSource, DataTable)
+        If TypeOf cell.Value Is DataRowView Then
+            Return DirectCast(cell.Value, DataRowView)(cell.ValueMember)
+        ElseIf TypeOf cell.Value Is String Then
+            If list IsNot Nothing Then
+                For Each r As DataRow In list.Rows
+                    If r(cell.DisplayMember).ToString() = cell.Value Then Return r(cell.ValueMember)
+                Next
+            End If
+            Return Nothing
+        End If
+        Return cell.Value
+    End Function
+
     Private Sub checkinvoice()
         Try
             Dim total As Integer = 0
@@ -65,12 +87,12 @@ Public Class frmSalesreturn
             ' An unselected combo cell holds Nothing, which compares equal to 0, so empty product
             ' or size cells are caught here.
             For a = 0 To gdearn.Rows.Count - 1
-                If gdearn.Rows(a).Cells(0).Value = 0 Then
+                If CellId(gdearn.Rows(a), 0) = 0 Then
                     lblerror.Visible = True
                     lblerror.Text = "Select a valid product / " & vbCrLf & "حدد المنتج الصالح"
                     Exit Sub
                 End If
-                If gdearn.Rows(a).Cells(1).Value = 0 Then
+                If CellId(gdearn.Rows(a), 1) = 0 Then
                     lblerror.Visible = True
                     lblerror.Text = "Select a product size / " & vbCrLf & " حدد حجم المنتج"
                     Exit Sub
@@ -85,7 +107,7 @@ Public Class frmSalesreturn
             ' size is allowed.
             For a = 0 To gdearn.Rows.Count - 1
                 For b = a + 1 To gdearn.Rows.Count - 1
-                    If gdearn.Rows(a).Cells(0).Value = gdearn.Rows(b).Cells(0).Value And gdearn.Rows(a).Cells(1).Value = gdearn.Rows(b).Cells(1).Value Then
+                    If CellId(gdearn.Rows(a), 0) = CellId(gdearn.Rows(b), 0) And CellId(gdearn.Rows(a), 1) = CellId(gdearn.Rows(b), 1) Then
                         lblerror.Visible = True
                         lblerror.Text = "Product selected multiple times / " & vbCrLf & " اختيار المنتج عدة مرات "
                         Exit Sub
@@ -134,8 +156,8 @@ Public Class frmSalesreturn
                 Dim dtPoint As DataTable
                 strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
                 command = New SqlClient.SqlCommand(strsql, GetConnection)
-                AddParameter("@item", gdearn.Rows(i).Cells(0).Value)
-                AddParameter("@itemsize", gdearn.Rows(i).Cells(1).Value)
+                AddParameter("@item", CellId(gdearn.Rows(i), 0))
+                AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
                 AddParameter("@city", cityid)
                 AddParameter("@tier", tierstatus)
                 adapter.SelectCommand = command
@@ -165,8 +187,8 @@ Public Class frmSalesreturn
                 Dim ItemTotal As Integer = 0
                 strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
                 command = New SqlClient.SqlCommand(strsql, GetConnection)
-                AddParameter("@item", gdearn.Rows(i).Cells(0).Value)
-                AddParameter("@itemsize", gdearn.Rows(i).Cells(1).Value)
+                AddParameter("@item", CellId(gdearn.Rows(i), 0))
+                AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
                 AddParameter("@city", cityid)
                 AddParameter("@tier", tierstatus)
                 adapter.SelectCommand = command
@@ -191,13 +213,13 @@ Public Class frmSalesreturn
                 AddParameter("@user", userid)
                 ' The quantity is stored negative, matching the negative points on the same row.
                 AddParameter("@qty", -1 * gdearn.Rows(i).Cells(2).Value)
-                AddParameter("@item", gdearn.Rows(i).Cells(0).Value)
+                AddParameter("@item", CellId(gdearn.Rows(i), 0))
                 AddParameter("@bonus", ItemBonus)
                 AddParameter("@total", ItemNormal)
                 AddParameter("@itempoint", dtPoint.Rows(0)("points"))
                 AddParameter("@mmid", memberid)
                 AddParameter("@redeem", ItemNormal)
-                AddParameter("@itemsize", gdearn.Rows(i).Cells(1).Value)
+                AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
                 AddParameter("@transid", TransNo)
                 command.ExecuteNonQuery()
 
@@ -254,10 +276,10 @@ Public Class frmSalesreturn
             If e.ColumnIndex = 6 Then
                 Dim a As Integer = 0
                 If gdearn.CurrentRow.Index = gdearn.Rows.Count - 1 Then
-                    If gdearn.CurrentRow.Cells(0).Value <> 0 And gdearn.CurrentRow.Cells(1).Value <> 0 And gdearn.CurrentRow.Cells(2).Value <> "" Then
+                    If CellId(gdearn.CurrentRow, 0) <> 0 And CellId(gdearn.CurrentRow, 1) <> 0 And gdearn.CurrentRow.Cells(2).Value <> "" Then
                         For a = 0 To gdearn.Rows.Count - 1
                             If a <> gdearn.CurrentRow.Index Then
-                                If gdearn.CurrentRow.Cells(0).Value = gdearn.Rows(a).Cells(0).Value And gdearn.CurrentRow.Cells(1).Value = gdearn.Rows(a).Cells(1).Value Then
+                                If CellId(gdearn.CurrentRow, 0) = CellId(gdearn.Rows(a), 0) And CellId(gdearn.CurrentRow, 1) = CellId(gdearn.Rows(a), 1) Then
                                     lblerror.Visible = True
                                     lblerror.Text = "Product selected multiple times / " & vbCrLf & "اختيار المنتج عدة مرات"
                                     Exit Sub
@@ -340,11 +362,11 @@ Public Class frmSalesreturn
             Dim dtsize, dtsize1, dtsize2 As DataTable
             dtsize = New DataTable
             If gdearn.CurrentCell.ColumnIndex = 1 Then
-                If gdearn.CurrentRow.Cells(0).Value <> 0 Then
+                If CellId(gdearn.CurrentRow, 0) <> 0 Then
                     ''******getting size info from product master table***
                     strsql = "select item_size from " & itemtablename & " where item_id=@item"
                     command = New SqlClient.SqlCommand(strsql, GetConnection)
-                    AddParameter("@item", gdearn.CurrentRow.Cells(0).Value)
+                    AddParameter("@item", CellId(gdearn.CurrentRow, 0))
                     adapter.SelectCommand = command
 
                     adapter.Fill(dtsize)
@@ -425,10 +447,10 @@ Public Class frmSalesreturn
             ' (index 2) of the last row.
             If e.KeyCode = 13 Or e.KeyCode = 9 Then
                 If gdearn.CurrentRow.Index = gdearn.Rows.Count - 1 Then
-                    If gdearn.CurrentRow.Cells(0).Value <> 0 And gdearn.CurrentRow.Cells(1).Value <> 0 And gdearn.CurrentRow.Cells(2).Value <> "" And gdearn.CurrentCell.ColumnIndex = 2 Then
+                    If CellId(gdearn.CurrentRow, 0) <> 0 And CellId(gdearn.CurrentRow, 1) <> 0 And gdearn.CurrentRow.Cells(2).Value <> "" And gdearn.CurrentCell.ColumnIndex = 2 Then
                         For a = 0 To gdearn.Rows.Count - 1
                             If a <> gdearn.CurrentRow.Index Then
-                                If gdearn.CurrentRow.Cells(0).Value = gdearn.Rows(a).Cells(0).Value And gdearn.CurrentRow.Cells(1).Value = gdearn.Rows(a).Cells(1).Value Then
+                                If CellId(gdearn.CurrentRow, 0) = CellId(gdearn.Rows(a), 0) And CellId(gdearn.CurrentRow, 1) = CellId(gdearn.Rows(a), 1) Then
                                     lblerror.Visible = True
                                     lblerror.Text = "Product selected mutiple times / " & vbCrLf & " اختيار المنتج عدة مرات"
                                     Exit Sub
@@ -447,6 +469,17 @@ Public Class frmSalesreturn
             End If
         Catch ex As Exception
         End Try
+    End Sub
+    ''' <summary>
+    ''' Mono's grid takes Enter and Tab as dialog keys, so KeyDown never sees them. Marking them
+    ''' input keys on the Qty cell of the last row lets gdearn_KeyDown add the next row there.
+    ''' </summary>
+    Private Sub gdearn_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles gdearn.PreviewKeyDown
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) AndAlso gdearn.CurrentCell IsNot Nothing Then
+            If gdearn.CurrentCell.ColumnIndex = 2 And gdearn.CurrentCell.RowIndex = gdearn.Rows.Count - 1 Then
+                e.IsInputKey = True
+            End If
+        End If
     End Sub
     Private Sub btnhome_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnhome.MouseHover
         ToolTip1.SetToolTip(btnhome, "Home")

@@ -61,6 +61,7 @@ Public Class frmmobilesearch
         Try
             Dim cardfrmt As String = ""
             Dim datareader As SqlClient.SqlDataReader
+            Dim found As Boolean = False
             ' Clears the message from any earlier search.
             validate.Text = ""
             ' Only a truly empty box is rejected here; spaces count as input and fall through to
@@ -117,10 +118,7 @@ Public Class frmmobilesearch
                                     nooftraining = "0"
                                 End If
 
-                                ' The member globals are filled before this form closes and the
-                                ' homepage opens.
-                                Me.Close()
-                                Show_Form(frmMemberHomepage)
+                                found = True
                             End While
                         Else
                             validate.Visible = True
@@ -180,8 +178,7 @@ Public Class frmmobilesearch
                                     nooftraining = "0"
                                 End If
 
-                                Me.Close()
-                                Call Show_Form(frmMemberHomepage)
+                                found = True
                             End While
                         Else
                             validate.Visible = True
@@ -198,6 +195,12 @@ Public Class frmmobilesearch
 
                 End If
 
+            End If
+            ' The member globals are filled above; the homepage opens only now, once the reader is
+            ' closed, because its load queries the same connection, which allows one open reader.
+            If found Then
+                Me.Close()
+                Show_Form(frmMemberHomepage)
             End If
 
         Catch ex As Exception
@@ -224,7 +227,7 @@ Public Class frmmobilesearch
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim spath As String = "http://203.0.113.10/memberreferral/Termsnconditions_Master.aspx"
+        Dim spath As String = My.Settings.PortalAddress & "/memberreferral/Termsnconditions_Master.aspx"
         Process.Start(spath)
     End Sub
 

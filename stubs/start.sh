@@ -7,7 +7,7 @@ here=$(cd "$(dirname "$0")" && pwd)
 bash "$here/SqlServer/start.sh"
 export SMTP_LOG=${SMTP_LOG:-/tmp/melneren-smtp.log}
 pkill -f "aiosmtpd -n -l 127.0.0.1:2525" || true
-nohup python3 -u -m aiosmtpd -n -l 127.0.0.1:2525 > "$SMTP_LOG" 2>&1 &
+nohup /usr/bin/python3 -u -m aiosmtpd -n -l 127.0.0.1:2525 > "$SMTP_LOG" 2>&1 &
 for _ in $(seq 50); do
     (exec 3<>/dev/tcp/127.0.0.1/2525) 2>/dev/null && exit 0
     sleep 0.2

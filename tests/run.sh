@@ -4,7 +4,7 @@
 set -e
 cd "$(dirname "$0")/.."
 if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! command -v pg_ctlcluster >/dev/null \
-        || ! python3 -c "import aiosmtpd" 2>/dev/null; then
+        || ! /usr/bin/python3 -c "import aiosmtpd" 2>/dev/null; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-complete xvfb postgresql python3-aiosmtpd >/dev/null
 fi
