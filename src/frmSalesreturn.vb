@@ -1,6 +1,6 @@
 Public Class frmSalesreturn
     Private ComboColumn1 As DataGridViewComboBoxCell
-    Private _Languagedisplay As String
+    Protected _Languagedisplay As String
     Private i As Integer
     Private Sub txtinvoice_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtinvoice.KeyDown
         ' Key 13 is Enter, which submits the same way the OK button does.
@@ -50,7 +50,7 @@ Public Class frmSalesreturn
 
     End Sub
 
-    Private Sub AddParameter(ByVal name As String, ByVal value As Object)
+    Protected Sub AddParameter(ByVal name As String, ByVal value As Object)
         ' Every call adds to whichever command was created last, so the command must be built
         ' before its parameters. Nothing is sent as an empty string.
         command.Parameters.AddWithValue(name, If(value Is Nothing, "", value))
@@ -62,7 +62,7 @@ Public Class frmSalesreturn
     ''' (DisplayMember), at times its DataRowView, so the id is looked up in the cell's list. An
     ''' empty cell, or a name not in the list, gives Nothing, which compares equal to 0.
     ''' </summary>
-    Friend Shared Function CellId(ByVal row As DataGridViewRow, ByVal column As Integer) As Object
+    Protected Shared Function CellId(ByVal row As DataGridViewRow, ByVal column As Integer) As Object
         Dim cell = DirectCast(row.Cells(column), DataGridViewComboBoxCell)
         Dim list = TryCast(cell.DataSource, DataTable)
         If TypeOf cell.Value Is DataRowView Then
@@ -78,7 +78,7 @@ Public Class frmSalesreturn
         Return cell.Value
     End Function
 
-    Private Sub checkinvoice()
+    Protected Overridable Sub checkinvoice()
         Try
             Dim total As Integer = 0
             Dim total2 As Integer = 0
