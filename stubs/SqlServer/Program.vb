@@ -8,10 +8,7 @@
 '
 ' Settings: port from the first argument (or "--port N") or MELNEREN_SQL_PORT, else 1433;
 ' PostgreSQL from MELNEREN_PG (an Npgsql connection string without Database), else
-' Host=127.0.0.1;Port=5432;Username=postgres;Password=postgres; database name from
-' MELNEREN_PG_DB, else valdalor (valdalor_PORT on another port, so that stand-ins on several
-' ports do not share a database); script folders from MELNEREN_SQL_SCRIPTS (separated by ':'),
-' else src/Database and this folder.
+' Host=127.0.0.1;Port=5432;Username=postgres;Password=postgres. The database is valdalor.
 
 Imports System.Net
 Imports System.Net.Sockets
@@ -31,8 +28,7 @@ Module Program
 
         Dim pgBase = Environment.GetEnvironmentVariable("MELNEREN_PG")
         If String.IsNullOrEmpty(pgBase) Then pgBase = "Host=127.0.0.1;Port=5432;Username=postgres;Password=postgres"
-        Dim dbName = Environment.GetEnvironmentVariable("MELNEREN_PG_DB")
-        If String.IsNullOrEmpty(dbName) Then dbName = If(port = 1433, "valdalor", "valdalor_" & port)
+        Dim dbName = "valdalor"
 
         Try
             BuildDatabase(pgBase, dbName, ScriptFolders())
@@ -59,8 +55,6 @@ Module Program
 
     ' src/Database, then this folder, both found from the repository root above the program.
     Private Function ScriptFolders() As List(Of String)
-        Dim given = Environment.GetEnvironmentVariable("MELNEREN_SQL_SCRIPTS")
-        If Not String.IsNullOrEmpty(given) Then Return given.Split(":"c).ToList()
         Dim dir = New DirectoryInfo(AppContext.BaseDirectory)
         While dir IsNot Nothing AndAlso Not File.Exists(Path.Combine(dir.FullName, "stubs", "SqlServer", "SqlServer.vbproj"))
             dir = dir.Parent

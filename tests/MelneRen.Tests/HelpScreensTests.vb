@@ -31,20 +31,15 @@ Public Class HelpScreensTests
     End Sub
 
     <Fact>
-    Sub ForgotPasswordAsksForTheUsername()
-        Start().btnForgotpwd.PerformClick()
+    Sub ForgotPasswordAsksForTheUsernameAndBackLeavesTheLogin()
+        Dim login = Start()
+        login.btnForgotpwd.PerformClick()
         Dim forgot = Shown(Of frmforgotpwd)()
         forgot.txtuser.Text = ""
         forgot.btnok.PerformClick()
         Assert.Equal("Enter Username / " & vbNewLine & "ادخل اسم المستخدم", forgot.validate.Text)
         Assert.Null(Shown(Of frmforgotpasswordconfirm)())
-    End Sub
-
-    <Fact>
-    Sub ForgotPasswordBackLeavesTheLogin()
-        Dim login = Start()
-        login.btnForgotpwd.PerformClick()
-        Shown(Of frmforgotpwd)().btnback.PerformClick()
+        forgot.btnback.PerformClick()
         System.Windows.Forms.Application.DoEvents()
         Assert.Null(Shown(Of frmforgotpwd)())
         Assert.Same(login, Shown(Of frmLogin)())
@@ -61,7 +56,7 @@ Public Class HelpScreensTests
     End Sub
 
     <Fact>
-    Sub HelpdeskShowsTheAddressAndBackReturnsToTheLogin()
+    Sub HelpdeskBackReturnsToTheLoginThenOnceLoggedInToTheSearch()
         Start().btnhelpdesk.PerformClick()
         System.Windows.Forms.Application.DoEvents()
         Dim helpdesk = Shown(Of frmcontacthepdesk)()
@@ -71,13 +66,10 @@ Public Class HelpScreensTests
         System.Windows.Forms.Application.DoEvents()
         Assert.NotNull(Shown(Of frmLogin)())
         Assert.Null(Shown(Of frmcontacthepdesk)())
-    End Sub
 
-    <Fact>
-    Sub HelpdeskBackReturnsToTheSearchOnceLoggedIn()
         LogIn().btnhelpdesk.PerformClick()
         System.Windows.Forms.Application.DoEvents()
-        Dim helpdesk = Shown(Of frmcontacthepdesk)()
+        helpdesk = Shown(Of frmcontacthepdesk)()
         Assert.Null(Shown(Of frmmobilesearch)())
         helpdesk.btnback.PerformClick()
         System.Windows.Forms.Application.DoEvents()
