@@ -108,6 +108,14 @@ Public Class Valdalor_StartComponent
         ' The current process is in this list, so more than one entry means another process with
         ' the same name is running.
         Dim localByName() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName(Id.ProcessName)
+        ' Mono names every other program that it runs after itself (mono-sgen); one of those that
+        ' has this program's file among its modules is another copy of this program.
+        For Each other As System.Diagnostics.Process In System.Diagnostics.Process.GetProcessesByName("mono-sgen")
+            Try
+                If other.Id <> Id.Id AndAlso other.Modules.Cast(Of ProcessModule)().Any(Function(m) m.ModuleName = Id.MainModule.ModuleName) Then localByName = {Id, other}
+            Catch ex As Exception
+            End Try
+        Next
         If localByName.Length > 1 Then
             MessageBox.Show("Valdalor Rewards is already running.")
         Else
