@@ -110,23 +110,7 @@ Public Class EarnPoints
                 command.ExecuteNonQuery()
             Next
             GetConnection.Close()
-            Dim dt1 As DataTable
-            ''*****updating the m/s record *******
-            strsql = "select sum(THM_NORMALPOINTS),sum(THM_BONUSPOINTS),sum(THM_TOTALPOINTS),sum(THM_REDEEMABLEPOINTS) from t_Earnpointsmaster where THM_MMID=@mmid"
-            command = New SqlClient.SqlCommand(strsql, GetConnection)
-            AddParameter("@mmid", memberid)
-            adapter.SelectCommand = command
-            dt1 = New DataTable()
-            adapter.Fill(dt1)
-            GetConnection.Close()
-            strsql = "update t_MemberMaster set MM_TotNormalpoints=@normal,MM_TotBonusPoints=@bonus,MM_TotPointsEarned=@earned,MM_RemainingPoints=@remaining where MM_ID=@mmid"
-            command = New SqlClient.SqlCommand(strsql, GetConnection)
-            AddParameter("@normal", dt1.Rows(0).Item(0))
-            AddParameter("@bonus", dt1.Rows(0).Item(1))
-            AddParameter("@earned", dt1.Rows(0).Item(2))
-            AddParameter("@remaining", dt1.Rows(0).Item(3))
-            AddParameter("@mmid", memberid)
-            command.ExecuteNonQuery()
+            UpdateMemberTotals()
             GetConnection.Close()
             ' The form closes before the transaction view opens, so a failed step above keeps
             ' the form open with the error shown.

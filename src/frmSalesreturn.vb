@@ -50,7 +50,7 @@ Public Class frmSalesreturn
 
     End Sub
 
-    Protected Sub AddParameter(ByVal name As String, ByVal value As Object)
+    Protected Shared Sub AddParameter(ByVal name As String, ByVal value As Object)
         ' Every call adds to whichever command was created last, so the command must be built
         ' before its parameters. Nothing is sent as an empty string.
         command.Parameters.AddWithValue(name, If(value Is Nothing, "", value))
@@ -77,6 +77,30 @@ Public Class frmSalesreturn
         End If
         Return cell.Value
     End Function
+
+    ''' <summary>
+    ''' Writes the member's totals in t_MemberMaster from the sums of the member's points rows.
+    ''' </summary>
+    Friend Shared Sub UpdateMemberTotals()
+        Dim dt1 As DataTable
+        Dim total23 As Double = 0
+        ''*****updating the m/s record *******
+        strsql = "select sum(THM_NORMALPOINTS),sum(THM_BONUSPOINTS),sum(THM_TOTALPOINTS),sum(THM_REDEEMABLEPOINTS) from t_Earnpointsmaster where THM_MMID=@mmid"
+        command = New SqlClient.SqlCommand(strsql, GetConnection)
+        AddParameter("@mmid", memberid)
+        adapter.SelectCommand = command
+        dt1 = New DataTable()
+        adapter.Fill(dt1)
+        GetConnection.Close()
+        strsql = "update t_MemberMaster set MM_TotNormalpoints=@normal,MM_TotBonusPoints=@bonus,MM_TotPointsEarned=@earned,MM_RemainingPoints=@remaining where MM_ID=@mmid"
+        command = New SqlClient.SqlCommand(strsql, GetConnection)
+        AddParameter("@normal", dt1.Rows(0).Item(0))
+        AddParameter("@bonus", dt1.Rows(0).Item(1))
+        AddParameter("@earned", dt1.Rows(0).Item(2))
+        AddParameter("@remaining", dt1.Rows(0).Item(3))
+        AddParameter("@mmid", memberid)
+        command.ExecuteNonQuery()
+    End Sub
 
     Protected Overridable Sub checkinvoice()
         Try
@@ -224,24 +248,7 @@ Public Class frmSalesreturn
                 command.ExecuteNonQuery()
 
             Next
-            Dim dt1 As DataTable
-            Dim total23 As Double = 0
-            ''*****updating the m/s record *******
-            strsql = "select sum(THM_NORMALPOINTS),sum(THM_BONUSPOINTS),sum(THM_TOTALPOINTS),sum(THM_REDEEMABLEPOINTS) from t_Earnpointsmaster where THM_MMID=@mmid"
-            command = New SqlClient.SqlCommand(strsql, GetConnection)
-            AddParameter("@mmid", memberid)
-            adapter.SelectCommand = command
-            dt1 = New DataTable()
-            adapter.Fill(dt1)
-            GetConnection.Close()
-            strsql = "update t_MemberMaster set MM_TotNormalpoints=@normal,MM_TotBonusPoints=@bonus,MM_TotPointsEarned=@earned,MM_RemainingPoints=@remaining where MM_ID=@mmid"
-            command = New SqlClient.SqlCommand(strsql, GetConnection)
-            AddParameter("@normal", dt1.Rows(0).Item(0))
-            AddParameter("@bonus", dt1.Rows(0).Item(1))
-            AddParameter("@earned", dt1.Rows(0).Item(2))
-            AddParameter("@remaining", dt1.Rows(0).Item(3))
-            AddParameter("@mmid", memberid)
-            command.ExecuteNonQuery()
+            UpdateMemberTotals()
             ' The form closes before the confirmation screen opens, so a failed step above keeps
             ' the form open with the error shown.
             Me.Close()

@@ -102,22 +102,7 @@ Public Class frmredemptionrequest
             GetConnection.Close()
 
             ' Member totals, as the sales return updates them.
-            Dim dt1 As DataTable
-            strsql = "select sum(THM_NORMALPOINTS),sum(THM_BONUSPOINTS),sum(THM_TOTALPOINTS),sum(THM_REDEEMABLEPOINTS) from t_Earnpointsmaster where THM_MMID=@mmid"
-            command = New SqlCommand(strsql, GetConnection())
-            command.Parameters.AddWithValue("@mmid", If(memberid, ""))
-            adapter.SelectCommand = command
-            dt1 = New DataTable()
-            adapter.Fill(dt1)
-            GetConnection.Close()
-            strsql = "update t_MemberMaster set MM_TotNormalpoints=@normal,MM_TotBonusPoints=@bonus,MM_TotPointsEarned=@earned,MM_RemainingPoints=@remaining where MM_ID=@mmid"
-            command = New SqlCommand(strsql, GetConnection())
-            command.Parameters.AddWithValue("@normal", dt1.Rows(0).Item(0))
-            command.Parameters.AddWithValue("@bonus", dt1.Rows(0).Item(1))
-            command.Parameters.AddWithValue("@earned", dt1.Rows(0).Item(2))
-            command.Parameters.AddWithValue("@remaining", dt1.Rows(0).Item(3))
-            command.Parameters.AddWithValue("@mmid", If(memberid, ""))
-            command.ExecuteNonQuery()
+            frmSalesreturn.UpdateMemberTotals()
             GetConnection.Close()
 
             Me.Close()
