@@ -25,36 +25,7 @@ Public Class EarnPoints
                 lblerror.Text = "Enter the invoice number / " & vbCrLf & "أدخل رقم الفاتورة"
                 Exit Sub
             End If
-            ' An unselected combo cell gives Nothing, which compares equal to 0, so empty product
-            ' or size cells are caught here.
-            For a = 0 To gdearn.Rows.Count - 1
-                If CellId(gdearn.Rows(a), 0) = 0 Then
-                    lblerror.Visible = True
-                    lblerror.Text = "Select a valid product / " & vbCrLf & "حدد المنتج الصالح"
-                    Exit Sub
-                End If
-                If CellId(gdearn.Rows(a), 1) = 0 Then
-                    lblerror.Visible = True
-                    lblerror.Text = "Select a product size / " & vbCrLf & " حدد حجم المنتج"
-                    Exit Sub
-                End If
-                If gdearn.Rows(a).Cells(2).Value = 0 Then
-                    lblerror.Visible = True
-                    lblerror.Text = "Enter the quantity purchased / " & vbCrLf & " أدخل الكمية المشتراة "
-                    Exit Sub
-                End If
-            Next
-            ' A duplicate is the same product and the same size. The same product in a different
-            ' size is allowed.
-            For a = 0 To gdearn.Rows.Count - 1
-                For b = a + 1 To gdearn.Rows.Count - 1
-                    If CellId(gdearn.Rows(a), 0) = CellId(gdearn.Rows(b), 0) And CellId(gdearn.Rows(a), 1) = CellId(gdearn.Rows(b), 1) Then
-                        lblerror.Visible = True
-                        lblerror.Text = "Product selected multiple times / " & vbCrLf & " اختيار المنتج عدة مرات "
-                        Exit Sub
-                    End If
-                Next
-            Next
+            If Not RowsChecked("Enter the quantity purchased / " & vbCrLf & " أدخل الكمية المشتراة ") Then Exit Sub
 
             ' First pass prices every row; nothing is inserted until each row has its points for
             ' the member's tier in the market of the shop's city. For example, 10 points a piece

@@ -102,42 +102,51 @@ Public Class frmSalesreturn
         command.ExecuteNonQuery()
     End Sub
 
+    ''' <summary>
+    ''' The row checks of OK: each row has a product, a size and a quantity (else qtyMessage), and
+    ''' no product and size stands twice. A failed check shows its message and gives False.
+    ''' </summary>
+    Protected Function RowsChecked(ByVal qtyMessage As String) As Boolean
+        ' An unselected combo cell holds Nothing, which compares equal to 0, so empty product
+        ' or size cells are caught here.
+        For a = 0 To gdearn.Rows.Count - 1
+            If CellId(gdearn.Rows(a), 0) = 0 Then
+                lblerror.Visible = True
+                lblerror.Text = "Select a valid product / " & vbCrLf & "حدد المنتج الصالح"
+                Return False
+            End If
+            If CellId(gdearn.Rows(a), 1) = 0 Then
+                lblerror.Visible = True
+                lblerror.Text = "Select a product size / " & vbCrLf & " حدد حجم المنتج"
+                Return False
+            End If
+            If gdearn.Rows(a).Cells(2).Value = 0 Then
+                lblerror.Visible = True
+                lblerror.Text = qtyMessage
+                Return False
+            End If
+        Next
+        ' A duplicate is the same product and the same size. The same product in a different
+        ' size is allowed.
+        For a = 0 To gdearn.Rows.Count - 1
+            For b = a + 1 To gdearn.Rows.Count - 1
+                If CellId(gdearn.Rows(a), 0) = CellId(gdearn.Rows(b), 0) And CellId(gdearn.Rows(a), 1) = CellId(gdearn.Rows(b), 1) Then
+                    lblerror.Visible = True
+                    lblerror.Text = "Product selected multiple times / " & vbCrLf & " اختيار المنتج عدة مرات "
+                    Return False
+                End If
+            Next
+        Next
+        Return True
+    End Function
+
     Protected Overridable Sub checkinvoice()
         Try
             Dim total As Integer = 0
             Dim total2 As Integer = 0
             lblerror.Visible = False
             lblerror.Text = ""
-            ' An unselected combo cell holds Nothing, which compares equal to 0, so empty product
-            ' or size cells are caught here.
-            For a = 0 To gdearn.Rows.Count - 1
-                If CellId(gdearn.Rows(a), 0) = 0 Then
-                    lblerror.Visible = True
-                    lblerror.Text = "Select a valid product / " & vbCrLf & "حدد المنتج الصالح"
-                    Exit Sub
-                End If
-                If CellId(gdearn.Rows(a), 1) = 0 Then
-                    lblerror.Visible = True
-                    lblerror.Text = "Select a product size / " & vbCrLf & " حدد حجم المنتج"
-                    Exit Sub
-                End If
-                If gdearn.Rows(a).Cells(2).Value = 0 Then
-                    lblerror.Visible = True
-                    lblerror.Text = "Enter the quantity to be returned / " & vbCrLf & " ادخل الكميه التي يمكن استرجاعها "
-                    Exit Sub
-                End If
-            Next
-            ' A duplicate is the same product and the same size. The same product in a different
-            ' size is allowed.
-            For a = 0 To gdearn.Rows.Count - 1
-                For b = a + 1 To gdearn.Rows.Count - 1
-                    If CellId(gdearn.Rows(a), 0) = CellId(gdearn.Rows(b), 0) And CellId(gdearn.Rows(a), 1) = CellId(gdearn.Rows(b), 1) Then
-                        lblerror.Visible = True
-                        lblerror.Text = "Product selected multiple times / " & vbCrLf & " اختيار المنتج عدة مرات "
-                        Exit Sub
-                    End If
-                Next
-            Next
+            If Not RowsChecked("Enter the quantity to be returned / " & vbCrLf & " ادخل الكميه التي يمكن استرجاعها ") Then Exit Sub
 
             Dim dtMem As DataTable
             Dim total1 As Double = 0
