@@ -169,10 +169,10 @@ Public Class frmMemberHomepage
                                 R_ADV = R_ADV + range.Rows(0).Item("voucheramount")
 
                                 lblvoucher.Text = R_ADV
-                            ElseIf REEDEMPOINTS >= 900 And REEDEMPOINTS < 1299 Then
+                            ElseIf REEDEMPOINTS >= 900 And REEDEMPOINTS < 1300 Then
                                 R_ADV = R_ADV + range.Rows(1).Item("voucheramount")
                                 lblvoucher.Text = R_ADV
-                            ElseIf REEDEMPOINTS >= 1300 And REEDEMPOINTS < 1999 Then
+                            ElseIf REEDEMPOINTS >= 1300 And REEDEMPOINTS < 2000 Then
                                 R_ADV = R_ADV + range.Rows(2).Item("voucheramount")
 
                                 lblvoucher.Text = R_ADV

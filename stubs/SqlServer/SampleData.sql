@@ -102,7 +102,7 @@ GO
 
 -- Voucher brackets of country 1, in this order: the homepage gives a voucher of voucheramount
 -- to redeemable points from minvalue to maxvalue (0-499: none); from 2500 on, each 2000 points
--- give the amount of the points = 2000 row, and a remainder of 500-899, 900-1298 or 1300-1998
+-- give the amount of the points = 2000 row, and a remainder of 500-899, 900-1299 or 1300-1999
 -- adds the amount of the first, second or third row.
 insert into PointVoucherMaster (country, points, minvalue, maxvalue, voucheramount) values (1, 500, 500, 899, 5);
 insert into PointVoucherMaster (country, points, minvalue, maxvalue, voucheramount) values (1, 900, 900, 1299, 10);

@@ -152,9 +152,9 @@ Public Class MemberTests
                           Return result
                       End Function
         ' under 500: none; a bracket's amount; from 2500 each 2000 gives the 2000 row's 25 and the
-        ' remainder 500-899 / 900-1298 / 1300-1998 adds the first / second / third row's amount.
+        ' remainder 500-899 / 900-1299 / 1300-1999 adds the first / second / third row's amount.
         Dim expected = {{0, 0}, {499, 0}, {500, 5}, {899, 5}, {900, 10}, {1300, 15}, {1999, 15}, {2000, 25}, {2499, 25},
-                        {2500, 30}, {4100, 50}, {5000, 60}, {7600, 90}}
+                        {2500, 30}, {3299, 35}, {3999, 40}, {4100, 50}, {5000, 60}, {7600, 90}}
         For i = 0 To expected.GetLength(0) - 1
             Assert.Equal(expected(i, 0) & " " & expected(i, 1), voucher(expected(i, 0)))
         Next
