@@ -33,16 +33,7 @@ Public Class EarnPoints
             Dim rowpoints(gdearn.Rows.Count - 1) As Double
             For i As Integer = 0 To gdearn.Rows.Count - 1
                 Dim dtPoint As DataTable
-                strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
-                command = New SqlClient.SqlCommand(strsql, GetConnection)
-                AddParameter("@item", CellId(gdearn.Rows(i), 0))
-                AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
-                AddParameter("@city", cityid)
-                AddParameter("@tier", tierstatus)
-                adapter.SelectCommand = command
-                dtPoint = New DataTable()
-                adapter.Fill(dtPoint)
-                GetConnection.Close()
+                dtPoint = ItemPoints(gdearn.Rows(i))
                 ' A row with no price row, or a null price, leaves the screen with no message.
                 If dtPoint.Rows.Count = 0 OrElse IsDBNull(dtPoint.Rows(0).Item(0)) Then Exit Sub
                 rowpoints(i) = dtPoint.Rows(0).Item(0)

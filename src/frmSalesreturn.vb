@@ -79,6 +79,24 @@ Public Class frmSalesreturn
     End Function
 
     ''' <summary>
+    ''' The points of a grid row's product and size for the member's tier in the market of the
+    ''' shop's city: no rows when there is no price row.
+    ''' </summary>
+    Protected Shared Function ItemPoints(ByVal row As DataGridViewRow) As DataTable
+        Dim dtPoint As New DataTable()
+        strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
+        command = New SqlClient.SqlCommand(strsql, GetConnection)
+        AddParameter("@item", CellId(row, 0))
+        AddParameter("@itemsize", CellId(row, 1))
+        AddParameter("@city", cityid)
+        AddParameter("@tier", tierstatus)
+        adapter.SelectCommand = command
+        adapter.Fill(dtPoint)
+        GetConnection.Close()
+        Return dtPoint
+    End Function
+
+    ''' <summary>
     ''' Writes the member's totals in t_MemberMaster from the sums of the member's points rows.
     ''' </summary>
     Friend Shared Sub UpdateMemberTotals()
@@ -187,16 +205,7 @@ Public Class frmSalesreturn
             For i As Integer = 0 To gdearn.Rows.Count - 1
                 Dim total4 As Double = 0
                 Dim dtPoint As DataTable
-                strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
-                command = New SqlClient.SqlCommand(strsql, GetConnection)
-                AddParameter("@item", CellId(gdearn.Rows(i), 0))
-                AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
-                AddParameter("@city", cityid)
-                AddParameter("@tier", tierstatus)
-                adapter.SelectCommand = command
-                dtPoint = New DataTable()
-                adapter.Fill(dtPoint)
-                GetConnection.Close()
+                dtPoint = ItemPoints(gdearn.Rows(i))
                 If dtPoint.Rows.Count > 0 Then
                     If Not IsDBNull(dtPoint.Rows(0).Item(0)) Then
                         total3 = total3 + (dtPoint.Rows(0).Item(0) * gdearn.Rows(i).Cells(2).Value)
@@ -218,16 +227,7 @@ Public Class frmSalesreturn
                 Dim ItemNormal As Integer = 0
                 Dim ItemBonus As Integer = 0
                 Dim ItemTotal As Integer = 0
-                strsql = "select points from Item_pointmaster_Tier where item_id=@item and itemsize=@itemsize and market in (select market from [City_Marketwise] where citi_id=@city) and tierstatus=@tier"
-                command = New SqlClient.SqlCommand(strsql, GetConnection)
-                AddParameter("@item", CellId(gdearn.Rows(i), 0))
-                AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
-                AddParameter("@city", cityid)
-                AddParameter("@tier", tierstatus)
-                adapter.SelectCommand = command
-                dtPoint = New DataTable()
-                adapter.Fill(dtPoint)
-                GetConnection.Close()
+                dtPoint = ItemPoints(gdearn.Rows(i))
                 ItemBonus = 0
                 ItemNormal = 0
                 ' Points are booked negative. For example, a quantity of 3 at 10 points each gives
