@@ -31,9 +31,8 @@ Public Class frmMemberHomepage
             status_ds = New DataTable
             adapter.Fill(status_ds)
 
-            ' Rows(0) throws when no tier matches. The catch then skips every later step and only
-            ' sets validate.Text.
-            If IsDBNull(status_ds.Rows(0).Item(0)) = False Then
+            ' A tier with no row in the master leaves the tier name blank.
+            If status_ds.Rows.Count > 0 AndAlso IsDBNull(status_ds.Rows(0).Item(0)) = False Then
                 ' The global tierstatus is replaced with the value read back from the master
                 ' table.
                 tierstatus = status_ds.Rows(0).Item(0)
@@ -121,7 +120,7 @@ Public Class frmMemberHomepage
             End If
 
             'calculating the iterating points
-            strsql = "select * from PointVoucherMaster where country=@countryid"
+            strsql = "select * from PointVoucherMaster where country=@countryid order by points"
             command = New SqlCommand(strsql, GetConnection())
             command.Parameters.AddWithValue("@countryid", If(CStr(countryid), ""))
             adapter.SelectCommand = command
@@ -163,9 +162,9 @@ Public Class frmMemberHomepage
                             If REEDEMPOINTS >= 0 And REEDEMPOINTS <= 499 Then
                                 lblvoucher.Text = R_ADV
                             ElseIf REEDEMPOINTS >= 500 And REEDEMPOINTS < 900 Then
-                                ' Rows 0, 1 and 2 are taken by position, so the remainder bands
-                                ' depend on the order the query returns them in. If there are
-                                ' fewer than three rows, the exception ends the load.
+                                ' Rows 0, 1 and 2 are taken by position, the query's order of
+                                ' points. If there are fewer than three rows, the exception ends
+                                ' the load.
                                 R_ADV = R_ADV + range.Rows(0).Item("voucheramount")
 
                                 lblvoucher.Text = R_ADV

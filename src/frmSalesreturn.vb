@@ -121,8 +121,9 @@ Public Class frmSalesreturn
     End Sub
 
     ''' <summary>
-    ''' The row checks of OK: each row has a product, a size and a quantity (else qtyMessage), and
-    ''' no product and size stands twice. A failed check shows its message and gives False.
+    ''' The row checks of OK: each row has a product, a size and a quantity above 0 (else
+    ''' qtyMessage), and no product and size stands twice. A failed check shows its message and
+    ''' gives False.
     ''' </summary>
     Protected Function RowsChecked(ByVal qtyMessage As String) As Boolean
         ' An unselected combo cell holds Nothing, which compares equal to 0, so empty product
@@ -138,7 +139,7 @@ Public Class frmSalesreturn
                 lblerror.Text = "Select a product size / " & vbCrLf & " حدد حجم المنتج"
                 Return False
             End If
-            If gdearn.Rows(a).Cells(2).Value = 0 Then
+            If gdearn.Rows(a).Cells(2).Value <= 0 Then
                 lblerror.Visible = True
                 lblerror.Text = qtyMessage
                 Return False
@@ -397,7 +398,7 @@ Public Class frmSalesreturn
                             adapter.SelectCommand = command
                             dtsize1 = New DataTable
                             adapter.Fill(dtsize1)
-                            i = gdearn.Rows.Count - 1
+                            i = gdearn.CurrentRow.Index
 
                             ComboColumn1 = DirectCast(gdearn.Rows(i).Cells(1), DataGridViewComboBoxCell)
                             ' The old list is cleared first, so an empty query result leaves no
@@ -422,7 +423,7 @@ Public Class frmSalesreturn
                             adapter.SelectCommand = command
                             dtsize2 = New DataTable
                             adapter.Fill(dtsize2)
-                            i = gdearn.Rows.Count - 1
+                            i = gdearn.CurrentRow.Index
 
                             ComboColumn1 = DirectCast(gdearn.Rows(i).Cells(1), DataGridViewComboBoxCell)
                             ComboColumn1.DataSource = Nothing

@@ -62,7 +62,7 @@ Public Class frmTransactionhistory
 
             lblmsg1.Visible = True
             Label1.Visible = True
-            If dtblredeepoints.Rows.Count > 0 Then
+            If dtblredeepoints.Rows.Count > 0 AndAlso Not IsDBNull(dtblredeepoints.Rows(0)(0)) Then
                 ' Appends to the designer text, so this assumes fillgrid runs once per form
                 ' instance.
                 lblmsg1.Text = lblmsg1.Text & "  " & dtblredeepoints.Rows(0)(0)

@@ -122,7 +122,8 @@ Public Class frmchangemobile
 
             End If
         Catch ex As Exception
-
+            lblerror.Visible = True
+            lblerror.Text = ex.Message
         End Try
     End Sub
 

@@ -82,7 +82,7 @@ Public Class frmnewmember
                 Exit Sub
             End If
 
-            Dim regex As New Regex("[A-Za-z]+$")
+            Dim regex As New Regex("^[A-Za-z ]+$")
             If Not regex.IsMatch(txtname.Text) Then
                 validate.Visible = True
                 validate.Text = "Invalid Name / " & vbCrLf & "اسم غير صحيح"
@@ -144,6 +144,18 @@ Public Class frmnewmember
                 txtmobile.Focus()
                 Exit Sub
             End If
+            If cmblang.Text = "--- Select ---" Then
+                validate.Visible = True
+                validate.Text = "Select language / " & vbCrLf & " حدد اللغة"
+                cmblang.Focus()
+                Exit Sub
+            End If
+            If cmbnationality.Text = "--- Select ---" Then
+                validate.Visible = True
+                validate.Text = "Select nationality / " & vbCrLf & " حدد الجنسية"
+                cmbnationality.Focus()
+                Exit Sub
+            End If
             ' membertelephone is set only after every check passes.
             membertelephone = mobilenew
             ' Nothing is saved yet. Saving waits for Yes in this panel.
@@ -171,8 +183,7 @@ Public Class frmnewmember
             ' Names are saved in proper case, so "JOHN smith" becomes "John Smith".
             command.Parameters.AddWithValue("@name", StrConv(txtname.Text, VbStrConv.ProperCase))
             command.Parameters.AddWithValue("@mobile", mobilenew)
-            ' The displayed text is saved rather than the ID, so the placeholder text is stored if
-            ' nothing was chosen.
+            ' The displayed text is saved rather than the ID.
             command.Parameters.AddWithValue("@nationality", cmbnationality.Text)
             command.Parameters.AddWithValue("@language", cmblang.Text)
             command.Parameters.AddWithValue("@cardno", cardno)

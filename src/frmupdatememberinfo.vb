@@ -35,18 +35,19 @@ Public Class frmupdatememberinfo
             adapter.SelectCommand = command
             Dim dt As New DataTable
             adapter.Fill(dt)
-            ' If no row matches memberid, Rows(0) throws and the Catch puts the message in
+            ' If no row matches memberid, Rows(0) throws and the Catch shows the message in
             ' validate.
             If Not IsDBNull(dt.Rows(0).Item("mm_name")) Then
                 txtname.Text = dt.Rows(0).Item("mm_name")
             End If
 
             ' Setting Text on a DropDownList selects the item with that text; an unmatched value
-            ' leaves the selection unchanged.
-            cmbnationality.Text = dt.Rows(0).Item("mm_nationality")
-            cmblang.Text = dt.Rows(0).Item("mm_language")
+            ' leaves the selection unchanged, as a null value does.
+            cmbnationality.Text = dt.Rows(0).Item("mm_nationality").ToString
+            cmblang.Text = dt.Rows(0).Item("mm_language").ToString
 
         Catch ex As Exception
+            validate.Visible = True
             validate.Text = ex.Message
         End Try
     End Sub
@@ -67,6 +68,16 @@ Public Class frmupdatememberinfo
             If txtname.Text.Trim = "" Then
                 validate.Visible = True
                 validate.Text = "Enter member name / " & vbCrLf & " إدخل اسم العميل"
+                Exit Sub
+            End If
+            If cmblang.Text = "--- Select ---" Then
+                validate.Visible = True
+                validate.Text = "Select language / " & vbCrLf & " حدد اللغة"
+                Exit Sub
+            End If
+            If cmbnationality.Text = "--- Select ---" Then
+                validate.Visible = True
+                validate.Text = "Select nationality / " & vbCrLf & " حدد الجنسية"
                 Exit Sub
             End If
             ' backup
@@ -99,7 +110,7 @@ Public Class frmupdatememberinfo
         Show_Form(frmMemberHomepage)
     End Sub
 
-    Private Sub btnhome_MouseHover(sender As Object, e As System.EventArgs)
+    Private Sub btnhome_MouseHover(sender As Object, e As System.EventArgs) Handles btnhome.MouseHover
         ToolTip1.SetToolTip(btnhome, "Home")
 
     End Sub

@@ -137,6 +137,9 @@ Public Class MemberTests
         Points(mm, 0, "R", 0, -500, redeemed:=500)  ' today's redemption: counts at once
         ' name tier trainings tier-points expired redeemable voucher redeemed lifetime available currency
         Assert.Equal("Figure Member Platinum 4 850 100 150 0 500 950 350 (AED) ", Figures(Home("4971500020")))
+        Shown(Of frmMemberHomepage)().btnback.PerformClick()
+        Points(Member("4971500022", "971580000022", "No Tier", 0), 5, "E", 600, 600) ' a tier with no name
+        Assert.Equal("No Tier  0 600 0 600 5 0 600 600 (AED) ", Figures(Home("4971500022")))
     End Sub
 
     <Fact>
@@ -193,13 +196,25 @@ Public Class MemberTests
         Assert.StartsWith("Enter member name", u.validate.Text)
         Assert.Equal(0, Sql("select MM_ID from t_MemberMasterBackup where MM_ID=@p0", mm).Rows.Count)
         u.txtname.Text = "New Name"
-        u.cmbnationality.Text = "Emirati"
+        u.cmblang.Text = "--- Select ---"
+        u.Submit.PerformClick()
+        Assert.StartsWith("Select language", u.validate.Text)
         u.cmblang.Text = "Arabic"
+        u.cmbnationality.Text = "--- Select ---"
+        u.Submit.PerformClick()
+        Assert.StartsWith("Select nationality", u.validate.Text)
+        Assert.Equal(0, Sql("select MM_ID from t_MemberMasterBackup where MM_ID=@p0", mm).Rows.Count)
+        u.cmbnationality.Text = "Emirati"
         u.Submit.PerformClick()
         Assert.Equal("New Name", Shown(Of frmMemberHomepage)().lblname.Text)
         Dim row = Function(table As String) String.Join("|", Sql("select MM_Name,MM_Nationality,MM_Language,MM_CardNo from " & table & " where MM_ID=@p0", mm).Rows(0).ItemArray)
         Assert.Equal("New Name|Emirati|Arabic|4971500040", row("t_MemberMaster"))
         Assert.Equal("Old Name|Indian|English|4971500040", row("t_MemberMasterBackup"))
+        Sql("delete from t_MemberMaster where MM_ID=@p0", mm)  ' gone since the homepage opened
+        Shown(Of frmMemberHomepage)().btnUpdateinfo.PerformClick()
+        u = Shown(Of frmupdatememberinfo)()
+        Assert.True(u.validate.Visible)
+        Assert.NotEqual("", u.validate.Text)
     End Sub
 
     ''' The sales return screen of a tier-1 member with one old earning of balance points.
@@ -255,6 +270,8 @@ Public Class MemberTests
         Assert.Equal("Select a product size", msg())
         Line(r, 0, "Interior Emulsion", "1 Litre", Nothing)
         Assert.Equal("Enter the quantity to be returned", msg())
+        Line(r, 0, "Interior Emulsion", "1 Litre", "-3")
+        Assert.Equal("Enter the quantity to be returned", msg())
         Line(r, 0, "Interior Emulsion", "1 Litre", "1")
         Raise(r.gdearn, "OnCellContentClick", New DataGridViewCellEventArgs(6, 0))
         Line(r, 1, "Interior Emulsion", "1 Litre", "3")
@@ -266,5 +283,17 @@ Public Class MemberTests
         r = SalesReturn("4971500052", "971580000052", 0)            ' no points at all
         Line(r, 0, "Interior Emulsion", "1 Litre", "1")
         Assert.Equal("Available points not sufficient", msg())
+    End Sub
+
+    <Fact>
+    Sub J17_EnteringASizeCellListsTheSizesOfThatRowsProduct()
+        Dim r = SalesReturn("4971500053", "971580000053", 100)
+        Line(r, 0, "Interior Emulsion", "1 Litre", "1")
+        Raise(r.gdearn, "OnCellContentClick", New DataGridViewCellEventArgs(6, 0))
+        Line(r, 1, "Exterior Paint", "1 Litre", "1")
+        r.gdearn.Rows(0).Cells(0).Value = "Tile Adhesive"           ' sold in kg
+        r.gdearn.CurrentCell = r.gdearn.Rows(0).Cells(1)
+        Dim sizes = Function(row As Integer) DirectCast(DirectCast(r.gdearn.Rows(row).Cells(1), DataGridViewComboBoxCell).DataSource, DataTable).Rows.Count
+        Assert.Equal({2, 5}, {sizes(0), sizes(1)})
     End Sub
 End Class
