@@ -73,7 +73,6 @@ Public Class EarnPoints
             Next
             GetConnection.Close()
             UpdateMemberTotals()
-            GetConnection.Close()
             ' The form closes before the transaction view opens, so a failed step above keeps
             ' the form open with the error shown.
             Me.Close()

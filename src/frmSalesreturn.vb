@@ -118,6 +118,7 @@ Public Class frmSalesreturn
         AddParameter("@remaining", dt1.Rows(0).Item(3))
         AddParameter("@mmid", memberid)
         command.ExecuteNonQuery()
+        GetConnection.Close()
     End Sub
 
     ''' <summary>

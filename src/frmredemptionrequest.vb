@@ -103,7 +103,6 @@ Public Class frmredemptionrequest
 
             ' Member totals, as the sales return updates them.
             frmSalesreturn.UpdateMemberTotals()
-            GetConnection.Close()
 
             Me.Close()
             Show_Form(frmRedemptionconfirmations)
