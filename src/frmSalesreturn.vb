@@ -3,8 +3,8 @@ Public Class frmSalesreturn
     Protected _Languagedisplay As String
     Private i As Integer
     Private Sub txtinvoice_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtinvoice.KeyDown
-        ' Key 13 is Enter, which submits the same way the OK button does.
-        If e.KeyCode = 13 Then
+        ' Enter submits the same way the OK button does.
+        If e.KeyCode = Keys.Enter Then
             Submit_Click(sender, e)
         End If
     End Sub
@@ -461,9 +461,9 @@ Public Class frmSalesreturn
             Dim a As Integer = 0
             lblerror.Visible = False
             lblerror.Text = ""
-            ' Keys 13 and 9 are Enter and Tab. A new row is added only when leaving the Qty column
-            ' (index 2) of the last row.
-            If e.KeyCode = 13 Or e.KeyCode = 9 Then
+            ' A new row is added only when Enter or Tab leaves the Qty column (index 2) of the last
+            ' row.
+            If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
                 If gdearn.CurrentRow.Index = gdearn.Rows.Count - 1 Then
                     If CellId(gdearn.CurrentRow, 0) <> 0 And CellId(gdearn.CurrentRow, 1) <> 0 And gdearn.CurrentRow.Cells(2).Value <> "" And gdearn.CurrentCell.ColumnIndex = 2 Then
                         For a = 0 To gdearn.Rows.Count - 1
