@@ -39,7 +39,6 @@ Public Class EarnPoints
                 rowpoints(i) = dtPoint.Rows(0).Item(0)
             Next
 
-            TransNo = ""
             ' One transaction id is shared by every row inserted for this invoice. The text of
             ' Now follows the current culture's date format.
             TransNo = shopno & "-" & Now

@@ -1,4 +1,3 @@
-Imports Microsoft.Win32.SystemEvents
 Imports Microsoft.Win32
 ''' <summary>
 ''' Borderless MDI window that hides to the tray instead of closing unless allowClose is set, and
@@ -112,7 +111,7 @@ Public Class MDIParent1
                 'If OS is going for shutdown/logoff
                 strsql = "update t_User_New set loginstatus=Null,loginchecktime=Null where Userid=@userid"
                 command = New SqlClient.SqlCommand(strsql, GetConnection)
-                command.Parameters.AddWithValue("@userid", CStr(userid))
+                command.Parameters.AddWithValue("@userid", userid)
                 command.ExecuteNonQuery()
                 command.Dispose()
                 GetConnection.Close()
@@ -134,7 +133,7 @@ Public Class MDIParent1
                 'we are actually closing if this variable is set to true.
                 strsql = "update t_User_New set loginstatus=Null,loginchecktime=Null where Userid=@userid"
                 command = New SqlClient.SqlCommand(strsql, GetConnection)
-                command.Parameters.AddWithValue("@userid", CStr(userid))
+                command.Parameters.AddWithValue("@userid", userid)
                 command.ExecuteNonQuery()
                 command.Dispose()
                 GetConnection.Close()
@@ -153,7 +152,7 @@ Public Class MDIParent1
             allowClose = True
             strsql = "update t_User_New set loginstatus=Null,loginchecktime=null where Userid=@userid"
             command = New SqlClient.SqlCommand(strsql, GetConnection)
-            command.Parameters.AddWithValue("@userid", CStr(userid))
+            command.Parameters.AddWithValue("@userid", userid)
             command.ExecuteNonQuery()
             command.Dispose()
             GetConnection.Close()
@@ -238,8 +237,8 @@ Public Class MDIParent1
         Try
             strsql = "update t_User_New set Loginchecktime=getdate() where shop_id=@shopno and userid=@userid"
             command = New Data.SqlClient.SqlCommand(strsql, GetConnection)
-            command.Parameters.AddWithValue("@shopno", CStr(shopno))
-            command.Parameters.AddWithValue("@userid", CStr(userid))
+            command.Parameters.AddWithValue("@shopno", shopno)
+            command.Parameters.AddWithValue("@userid", userid)
             command.ExecuteNonQuery()
             command.Dispose()
             GetConnection.Close()
@@ -250,6 +249,5 @@ Public Class MDIParent1
     Private Sub Label1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.MouseHover
         ToolTip1.SetToolTip(Label1, "Click here to drag the interface")
     End Sub
-    Private mouse_offset As Point
    
 End Class

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Public Class Valdalor_StartComponent
     Inherits System.ComponentModel.Component
 
@@ -71,7 +70,7 @@ Public Class Valdalor_StartComponent
             NotifyIcon1.Visible = False
             strsql = "update t_User_New set loginstatus=Null,loginchecktime=null where Userid=@userid"
             command = New SqlClient.SqlCommand(strsql, GetConnection)
-            command.Parameters.AddWithValue("@userid", CStr(userid))
+            command.Parameters.AddWithValue("@userid", userid)
             command.ExecuteNonQuery()
             command.Dispose()
             GetConnection.Close()

@@ -177,7 +177,6 @@ Public Class frmLogin
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
 
-        Dim str As String = Environment.CurrentDirectory
         frmtermsandconditions.Arabflag = "Arabic"
         frmtermsandconditions.FillTermsArabic()
         frmtermsandconditions.Show()

@@ -1,5 +1,3 @@
-Imports MelneRen.GeneralModule
-
 Public Class frmMainhomepage
 
 

@@ -10,17 +10,11 @@ Public Class frmMemberHomepage
             lblname.Text = membername
             ' This must follow setting the text, because AutoSize changes the width it centres on.
             lblname.Left = ((Me.BackgroundImage.Width) / 2) - ((lblname.Size.Width) / 2)
-            Dim total_points, Records As Double
+            Dim Records As Double
             Dim voucher_value, Redeem_points1, R_ADV, REEDEMPOINTS As Integer
-            Dim ds, flow_ds, member_ds, range, total_ds, status_ds, tier_ds, expired_ds, Trans_Tcf_stock As DataTable
-            Dim status, old_tier_val1, name As String
+            Dim ds, flow_ds, member_ds, range, status_ds, tier_ds, expired_ds As DataTable
             Dim i As Integer
-            Dim Poistivetierpoints, tierpoints, expiredpoints As Double
-            total_points = 0.0
-            Redeem_points1 = 0.0
-            lblvoucher.Text = CStr(0)
-            tierpoints = 0
-            Poistivetierpoints = 0
+            lblvoucher.Text = "0"
 
 
             'tier status master code
@@ -68,14 +62,12 @@ Public Class frmMemberHomepage
             adapter.Fill(tier_ds)
 
             If IsDBNull(tier_ds.Rows(0).Item(0)) = False Then
-                tierpoints = tier_ds.Rows(0).Item(0)
                 If tier_ds.Rows(0).Item(0) >= 0 Then
                     lbltier.Text = tier_ds.Rows(0).Item(0)
                 Else
                     lbltier.Text = 0
                 End If
             Else
-                tierpoints = 0.0
                 lbltier.Text = 0
             End If
 
@@ -87,14 +79,12 @@ Public Class frmMemberHomepage
             adapter.Fill(expired_ds)
 
             If IsDBNull(expired_ds.Rows(0).Item(0)) = False Then
-                expiredpoints = expired_ds.Rows(0).Item(0)
                 If expired_ds.Rows(0).Item(0) >= 0 Then
                     lblexpired.Text = expired_ds.Rows(0).Item(0)
                 Else
                     lblexpired.Text = 0
                 End If
             Else
-                expiredpoints = 0.0
                 lblexpired.Text = 0
             End If
 
@@ -108,21 +98,19 @@ Public Class frmMemberHomepage
             adapter.Fill(member_ds)
 
             If IsDBNull(member_ds.Rows(0).Item(0)) = False Then
-                total_points = member_ds.Rows(0).Item(0)
                 If member_ds.Rows(0).Item(0) >= 0 Then
                     lblRFR.Text = member_ds.Rows(0).Item(0)
                 Else
                     lblRFR.Text = 0
                 End If
             Else
-                total_points = 0.0
                 lblRFR.Text = 0
             End If
 
             'calculating the iterating points
             strsql = "select * from PointVoucherMaster where country=@countryid order by points"
             command = New SqlCommand(strsql, GetConnection())
-            command.Parameters.AddWithValue("@countryid", If(CStr(countryid), ""))
+            command.Parameters.AddWithValue("@countryid", If(countryid, ""))
             adapter.SelectCommand = command
             range = New DataTable
             adapter.Fill(range)
@@ -218,7 +206,7 @@ Public Class frmMemberHomepage
 
             strsql = "Select COUNTRY_CURRENCY from T_COUNTRY WHERE COUNTRY_ID=@countryid"
             command = New SqlCommand(strsql, GetConnection)
-            command.Parameters.AddWithValue("@countryid", If(CStr(countryid), ""))
+            command.Parameters.AddWithValue("@countryid", If(countryid, ""))
             adapter.SelectCommand = command
             ds = New DataTable
             adapter.Fill(ds)

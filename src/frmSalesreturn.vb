@@ -101,7 +101,6 @@ Public Class frmSalesreturn
     ''' </summary>
     Friend Shared Sub UpdateMemberTotals()
         Dim dt1 As DataTable
-        Dim total23 As Double = 0
         ''*****updating the m/s record *******
         strsql = "select sum(THM_NORMALPOINTS),sum(THM_BONUSPOINTS),sum(THM_TOTALPOINTS),sum(THM_REDEEMABLEPOINTS) from t_Earnpointsmaster where THM_MMID=@mmid"
         command = New SqlClient.SqlCommand(strsql, GetConnection)
@@ -162,8 +161,6 @@ Public Class frmSalesreturn
 
     Protected Overridable Sub checkinvoice()
         Try
-            Dim total As Integer = 0
-            Dim total2 As Integer = 0
             lblerror.Visible = False
             lblerror.Text = ""
             If Not RowsChecked("Enter the quantity to be returned / " & vbCrLf & " ادخل الكميه التي يمكن استرجاعها ") Then Exit Sub
@@ -195,17 +192,14 @@ Public Class frmSalesreturn
                 Exit Sub
             End If
 
-            TransNo = ""
             ' One transaction id is shared by every row inserted for this return. The text of Now
             ' follows the current culture's date format.
             TransNo = shopno & "-" & Now
-            total3 = 0
             ' First pass only checks; nothing is inserted until every row is priced and the
             ' running sum fits the balance. For example, with a balance of 50, rows of 2 x 10 and
             ' 3 x 15 reach 20 and then 65, so the return is refused. A row with no price row, or a
             ' null price, leaves the screen with no message.
             For i As Integer = 0 To gdearn.Rows.Count - 1
-                Dim total4 As Double = 0
                 Dim dtPoint As DataTable
                 dtPoint = ItemPoints(gdearn.Rows(i))
                 If dtPoint.Rows.Count > 0 Then
@@ -230,8 +224,6 @@ Public Class frmSalesreturn
                 Dim ItemBonus As Integer = 0
                 Dim ItemTotal As Integer = 0
                 dtPoint = ItemPoints(gdearn.Rows(i))
-                ItemBonus = 0
-                ItemNormal = 0
                 ' Points are booked negative. For example, a quantity of 3 at 10 points each gives
                 ' -30. Rows(0) is read without a check because the first pass already exits unless
                 ' every grid row found a non-null points value.

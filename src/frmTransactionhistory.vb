@@ -35,7 +35,7 @@ Public Class frmTransactionhistory
             strsql = "select top 25 * from Transactionhistory where memberid=@memberid and thm_shopno=@shopno order by thm_dt desc"
             command = New SqlClient.SqlCommand(strsql, GetConnection)
             command.Parameters.AddWithValue("@memberid", memberid)
-            command.Parameters.AddWithValue("@shopno", CStr(shopno))
+            command.Parameters.AddWithValue("@shopno", shopno)
             adapter.SelectCommand = command
             Dim dtblone As DataTable = New DataTable()
             adapter.Fill(dtblone)

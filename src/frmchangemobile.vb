@@ -1,9 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Drawing.Printing
-Imports System.Drawing
-Imports System.Data
-Imports System.Threading
-Imports Rectangle = System.Drawing.Rectangle
 Imports System.Net.Mail
 
 Public Class frmchangemobile
@@ -22,13 +17,10 @@ Public Class frmchangemobile
                 txtnewmobile.Focus()
                 Exit Sub
             Else
-                Dim intmob As Integer
                 Dim reducedmobile As String
-                intmob = 0
                 ' Only one leading zero is removed, so the typed number can be entered with or
                 ' without its trunk zero.
                 If (txtnewmobile.Text.StartsWith("0")) Then
-                    intmob = txtnewmobile.Text.Length
                     reducedmobile = txtnewmobile.Text.Remove(0, 1)
                 Else
                     reducedmobile = txtnewmobile.Text
@@ -37,14 +29,14 @@ Public Class frmchangemobile
                 newmobile = txtcountryid.Text & reducedmobile
                 strsql = "select length from t_country where country_id=@country_id"
                 command = New SqlCommand(strsql, GetConnection)
-                command.Parameters.AddWithValue("@country_id", CStr(countryid))
+                command.Parameters.AddWithValue("@country_id", countryid)
                 adapter.SelectCommand = command
                 Dim dt_mobilelength As New DataTable
                 adapter.Fill(dt_mobilelength)
                 ' The allowed length comes from t_country and covers the country code plus the
                 ' number. For example, code "966" with "050123456" typed gives "96650123456", so
                 ' length must be 11.
-                intmob = dt_mobilelength.Rows(0).Item(0)
+                Dim intmob As Integer = dt_mobilelength.Rows(0).Item(0)
                 GetConnection.Close()
                 If newmobile.Length <> intmob Then
                     lblerror.Visible = True
@@ -144,7 +136,7 @@ Public Class frmchangemobile
         Dim dt_code As DataTable
         strsql = "select country_code from t_country where country_id=@country_id"
         command = New SqlCommand(strsql, GetConnection)
-        command.Parameters.AddWithValue("@country_id", CStr(countryid))
+        command.Parameters.AddWithValue("@country_id", countryid)
         adapter.SelectCommand = command
         dt_code = New DataTable
         adapter.Fill(dt_code)

@@ -1,6 +1,3 @@
-Imports System.Drawing.Drawing2D
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement.Window
-
 Public Class frmmobilesearch
 
     Private Sub frmmobilesearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -71,16 +68,13 @@ Public Class frmmobilesearch
                 validate.Text = "Enter the number to be searched / " & vbCrLf & "أدخل الرقم للبحث"
                 Exit Sub
             Else
-                Dim mynumber As Integer
-                mynumber = txtsearch.TextLength
-
                 ' Numbers starting with "4" are treated as member card numbers and must be exactly
                 ' 10 characters; every other input is treated as a mobile number.
                 If txtsearch.Text.StartsWith("4") Then
                     If txtsearch.TextLength = 10 Then
                         strsql = "select * from  t_country where country_id=@countryid"
                         command = New SqlClient.SqlCommand(strsql, GetConnection)
-                        command.Parameters.AddWithValue("@countryid", CStr(countryid))
+                        command.Parameters.AddWithValue("@countryid", countryid)
                         datareader = command.ExecuteReader
                         If datareader.HasRows Then
                             ' If several rows come back, the last row's card_format is kept.
@@ -137,7 +131,7 @@ Public Class frmmobilesearch
                     ' as the card path does.
                     strsql = "Select country_code,length FROM  dbo.t_country INNER JOIN  dbo.t_Shopmaster ON dbo.t_country.country_id = dbo.t_Shopmaster.shop_country  where shop_id=@shopid"
                     command = New SqlClient.SqlCommand(strsql, GetConnection)
-                    command.Parameters.AddWithValue("@shopid", CStr(shopno))
+                    command.Parameters.AddWithValue("@shopid", shopno)
                     datareader = command.ExecuteReader
                     Dim countrycode As String = ""
                     Dim length As String = ""
@@ -237,7 +231,6 @@ Public Class frmmobilesearch
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Dim spath As String = Environment.CurrentDirectory
         ' Arabflag is set before FillTermsArabic runs and the form is shown.
         frmtermsandconditions.Arabflag = "Arab"
         frmtermsandconditions.FillTermsArabic()

@@ -12,7 +12,7 @@ Public Class frmnewmember
             txtname.Focus()
             strsql = "select country_code from t_country where country_id=@countryid"
             command = New SqlCommand(strsql, GetConnection)
-            command.Parameters.AddWithValue("@countryid", If(CStr(countryid), ""))
+            command.Parameters.AddWithValue("@countryid", If(countryid, ""))
             adapter.SelectCommand = command
             Dim dtable As New DataTable
             adapter.Fill(dtable)
@@ -102,9 +102,7 @@ Public Class frmnewmember
                 txtmobile.Focus()
                 Exit Sub
             End If
-            Dim count = 0
             If txtmobile.Text.StartsWith("0") Then
-                count = txtmobile.Text.Length
                 mobile = txtmobile.Text.Remove(0, 1)
             Else
                 mobile = txtmobile.Text
@@ -127,14 +125,13 @@ Public Class frmnewmember
                 txtmobile.Focus()
                 Exit Sub
             End If
-            count = 0
             strsql = "select length from t_country where country_id=@countryid"
             command = New SqlCommand(strsql, GetConnection)
-            command.Parameters.AddWithValue("@countryid", If(CStr(countryid), ""))
+            command.Parameters.AddWithValue("@countryid", If(countryid, ""))
             adapter.SelectCommand = command
             Dim dt As New DataTable
             adapter.Fill(dt)
-            count = dt.Rows(0).Item(0)
+            Dim count As Integer = dt.Rows(0).Item(0)
             GetConnection.Close()
             ' The length from t_country is checked against the full number including the country
             ' code, not against what was typed.
@@ -187,8 +184,8 @@ Public Class frmnewmember
             command.Parameters.AddWithValue("@nationality", cmbnationality.Text)
             command.Parameters.AddWithValue("@language", cmblang.Text)
             command.Parameters.AddWithValue("@cardno", cardno)
-            command.Parameters.AddWithValue("@shopno", If(CStr(shopno), ""))
-            command.Parameters.AddWithValue("@userid", If(CStr(userid), ""))
+            command.Parameters.AddWithValue("@shopno", If(shopno, ""))
+            command.Parameters.AddWithValue("@userid", If(userid, ""))
             command.ExecuteNonQuery()
             command.Dispose()
             GetConnection.Close()

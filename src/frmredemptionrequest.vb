@@ -22,7 +22,7 @@ Public Class frmredemptionrequest
 
             strsql = "select * from PointVoucherMaster where country=@countryid order by points"
             command = New SqlCommand(strsql, GetConnection())
-            command.Parameters.AddWithValue("@countryid", If(CStr(countryid), ""))
+            command.Parameters.AddWithValue("@countryid", If(countryid, ""))
             adapter.SelectCommand = command
             vouchers = New DataTable
             adapter.Fill(vouchers)

@@ -1,7 +1,5 @@
-Imports System.Windows.Forms
 Imports System.Net.Mail
 Imports System.Threading.Thread
-Imports System
 
 
 Public Class frmrequestacall
