@@ -47,25 +47,25 @@ Public Class EarnPoints
                 Dim ItemNormal As Integer = 0
                 Dim ItemBonus As Integer = 0
                 Dim ItemTotal As Integer = 0
-                ItemTotal = gdearn.Rows(i).Cells(2).Value * rowpoints(i)
+                ItemNormal = gdearn.Rows(i).Cells(2).Value * rowpoints(i)
                 ' Bonus is always 0 here, so the total and redeemable values equal the normal
                 ' value.
-                ItemNormal = ItemTotal + ItemBonus
+                ItemTotal = ItemNormal + ItemBonus
                 strsql = "insert into t_Earnpointsmaster (THM_DT,THM_NORMALPOINTS,THM_SHOPNO,THM_INVNO,THM_USER,THM_QTY, THM_ITEM,THM_BONUSPOINTS,THM_TOTALPOINTS,THM_ITEMPOINT,THM_MMID,THM_REDEEMABLEPOINTS,THM_CAMPID,THM_ITEMSIZE,THM_TRANSID,THM_TRANSTYPE) values (@dt,@normal,@shopno,@invno,@user,@qty,@item,"
                 strsql = strsql & "@bonus,@total,@itempoint,@mmid,@redeem,'0',@itemsize,@transid,'E')"
                 command = New SqlClient.SqlCommand(strsql, GetConnection)
                 AddParameter("@dt", earnedon)
-                AddParameter("@normal", ItemTotal)
+                AddParameter("@normal", ItemNormal)
                 AddParameter("@shopno", shopno)
                 AddParameter("@invno", txtinvoice.Text.Trim())
                 AddParameter("@user", userid)
                 AddParameter("@qty", gdearn.Rows(i).Cells(2).Value)
                 AddParameter("@item", CellId(gdearn.Rows(i), 0))
                 AddParameter("@bonus", ItemBonus)
-                AddParameter("@total", ItemNormal)
+                AddParameter("@total", ItemTotal)
                 AddParameter("@itempoint", rowpoints(i))
                 AddParameter("@mmid", memberid)
-                AddParameter("@redeem", ItemNormal)
+                AddParameter("@redeem", ItemTotal)
                 AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
                 AddParameter("@transid", TransNo)
                 command.ExecuteNonQuery()

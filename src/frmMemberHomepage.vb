@@ -10,8 +10,8 @@ Public Class frmMemberHomepage
             lblname.Text = membername
             ' This must follow setting the text, because AutoSize changes the width it centres on.
             lblname.Left = ((Me.BackgroundImage.Width) / 2) - ((lblname.Size.Width) / 2)
-            Dim Records As Double
-            Dim voucher_value, Redeem_points1, R_ADV, REEDEMPOINTS As Integer
+            Dim blocks As Double
+            Dim voucher_value, whole_blocks, voucher_total, remainder As Integer
             Dim ds, flow_ds, member_ds, range, status_ds, tier_ds, expired_ds As DataTable
             Dim i As Integer
             lblvoucher.Text = "0"
@@ -132,8 +132,8 @@ Public Class frmMemberHomepage
                             ' Each bracket row is tested in turn and a later match overwrites an
                             ' earlier one. Sums of 2500 or more fall to the last branch, which
                             ' gives the same result on every pass.
-                            Records = member_ds.Rows(0).Item(0) / 2000
-                            Redeem_points1 = Math.Truncate(Records)
+                            blocks = member_ds.Rows(0).Item(0) / 2000
+                            whole_blocks = Math.Truncate(blocks)
                             ' If no row has points = 2000, voucher_value stays 0 and the whole
                             ' blocks add nothing.
                             For l = 0 To range.Rows.Count - 1
@@ -143,26 +143,26 @@ Public Class frmMemberHomepage
                                     Exit For
                                 End If
                             Next
-                            R_ADV = Redeem_points1 * voucher_value
+                            voucher_total = whole_blocks * voucher_value
                             ' The result is stored in an Integer, so a fractional sum is rounded
                             ' on assignment.
-                            REEDEMPOINTS = member_ds.Rows(0).Item(0) - (Redeem_points1 * 2000)
-                            If REEDEMPOINTS >= 0 And REEDEMPOINTS <= 499 Then
-                                lblvoucher.Text = R_ADV
-                            ElseIf REEDEMPOINTS >= 500 And REEDEMPOINTS < 900 Then
+                            remainder = member_ds.Rows(0).Item(0) - (whole_blocks * 2000)
+                            If remainder >= 0 And remainder <= 499 Then
+                                lblvoucher.Text = voucher_total
+                            ElseIf remainder >= 500 And remainder < 900 Then
                                 ' Rows 0, 1 and 2 are taken by position, the query's order of
                                 ' points. If there are fewer than three rows, the exception ends
                                 ' the load.
-                                R_ADV = R_ADV + range.Rows(0).Item("voucheramount")
+                                voucher_total = voucher_total + range.Rows(0).Item("voucheramount")
 
-                                lblvoucher.Text = R_ADV
-                            ElseIf REEDEMPOINTS >= 900 And REEDEMPOINTS < 1300 Then
-                                R_ADV = R_ADV + range.Rows(1).Item("voucheramount")
-                                lblvoucher.Text = R_ADV
-                            ElseIf REEDEMPOINTS >= 1300 And REEDEMPOINTS < 2000 Then
-                                R_ADV = R_ADV + range.Rows(2).Item("voucheramount")
+                                lblvoucher.Text = voucher_total
+                            ElseIf remainder >= 900 And remainder < 1300 Then
+                                voucher_total = voucher_total + range.Rows(1).Item("voucheramount")
+                                lblvoucher.Text = voucher_total
+                            ElseIf remainder >= 1300 And remainder < 2000 Then
+                                voucher_total = voucher_total + range.Rows(2).Item("voucheramount")
 
-                                lblvoucher.Text = R_ADV
+                                lblvoucher.Text = voucher_total
                             End If
 
 

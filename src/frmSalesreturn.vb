@@ -166,8 +166,8 @@ Public Class frmSalesreturn
             If Not RowsChecked("Enter the quantity to be returned / " & vbCrLf & " ادخل الكميه التي يمكن استرجاعها ") Then Exit Sub
 
             Dim dtMem As DataTable
-            Dim total1 As Double = 0
-            Dim total3 As Double = 0
+            Dim balance As Double = 0
+            Dim runningsum As Double = 0
             ' The balance is the sum of all redeemable entries for the member, so earlier returns
             ' (negative rows) already reduce it.
             strsql = "select sum(thm_redeemablepoints) from t_Earnpointsmaster where THM_MMID=@mmid"
@@ -178,15 +178,15 @@ Public Class frmSalesreturn
             adapter.Fill(dtMem)
             If dtMem.Rows.Count > 0 Then
                 If Not IsDBNull(dtMem.Rows(0).Item(0)) Then
-                    total1 = dtMem.Rows(0).Item(0)
+                    balance = dtMem.Rows(0).Item(0)
                 Else
-                    total1 = 0
+                    balance = 0
                 End If
             End If
             GetConnection.Close()
             ' A member with no entries gets a null sum, which becomes 0 here and is refused before
             ' any item is priced.
-            If total1 <= 0 Then
+            If balance <= 0 Then
                 lblerror.Visible = True
                 lblerror.Text = "Available points not sufficient / " & vbCrLf & "النقاط المتاحه ليست كافيه "
                 Exit Sub
@@ -204,8 +204,8 @@ Public Class frmSalesreturn
                 dtPoint = ItemPoints(gdearn.Rows(i))
                 If dtPoint.Rows.Count > 0 Then
                     If Not IsDBNull(dtPoint.Rows(0).Item(0)) Then
-                        total3 = total3 + (dtPoint.Rows(0).Item(0) * gdearn.Rows(i).Cells(2).Value)
-                        If total1 < total3 Then
+                        runningsum = runningsum + (dtPoint.Rows(0).Item(0) * gdearn.Rows(i).Cells(2).Value)
+                        If balance < runningsum Then
                             lblerror.Visible = True
                             lblerror.Text = "Available points not sufficient / " & vbCrLf & "النقاط المتاحه ليست كافيه "
                             Exit Sub
@@ -227,25 +227,25 @@ Public Class frmSalesreturn
                 ' Points are booked negative. For example, a quantity of 3 at 10 points each gives
                 ' -30. Rows(0) is read without a check because the first pass already exits unless
                 ' every grid row found a non-null points value.
-                ItemTotal = -1 * gdearn.Rows(i).Cells(2).Value * dtPoint.Rows(0)("points")
+                ItemNormal = -1 * gdearn.Rows(i).Cells(2).Value * dtPoint.Rows(0)("points")
                 strsql = "insert into t_Earnpointsmaster (THM_DT,THM_NORMALPOINTS,THM_SHOPNO,THM_INVNO,THM_USER,THM_QTY, THM_ITEM,THM_BONUSPOINTS,THM_TOTALPOINTS,THM_ITEMPOINT,THM_MMID,THM_REDEEMABLEPOINTS,THM_CAMPID,THM_ITEMSIZE,THM_TRANSID,THM_TRANSTYPE) values (@dt,@normal,@shopno,'',@user,@qty,@item,"
                 ' Bonus is always 0 here, so the total and redeemable values equal the normal
                 ' value. In the example above, each is -30.
-                ItemNormal = ItemTotal + ItemBonus
+                ItemTotal = ItemNormal + ItemBonus
                 strsql = strsql & "@bonus,@total,@itempoint,@mmid,@redeem,'0',@itemsize,@transid,'R')"
                 command = New SqlClient.SqlCommand(strsql, GetConnection)
                 AddParameter("@dt", CStr(Now))
-                AddParameter("@normal", ItemTotal)
+                AddParameter("@normal", ItemNormal)
                 AddParameter("@shopno", shopno)
                 AddParameter("@user", userid)
                 ' The quantity is stored negative, matching the negative points on the same row.
                 AddParameter("@qty", -1 * gdearn.Rows(i).Cells(2).Value)
                 AddParameter("@item", CellId(gdearn.Rows(i), 0))
                 AddParameter("@bonus", ItemBonus)
-                AddParameter("@total", ItemNormal)
+                AddParameter("@total", ItemTotal)
                 AddParameter("@itempoint", dtPoint.Rows(0)("points"))
                 AddParameter("@mmid", memberid)
-                AddParameter("@redeem", ItemNormal)
+                AddParameter("@redeem", ItemTotal)
                 AddParameter("@itemsize", CellId(gdearn.Rows(i), 1))
                 AddParameter("@transid", TransNo)
                 command.ExecuteNonQuery()

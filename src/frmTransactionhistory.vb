@@ -55,17 +55,17 @@ Public Class frmTransactionhistory
             adapter.SelectCommand = command
 
 
-            Dim dtblredeepoints As DataTable = New DataTable()
+            Dim dtblredeempoints As DataTable = New DataTable()
 
-            adapter.Fill(dtblredeepoints)
+            adapter.Fill(dtblredeempoints)
             GetConnection.Close()
 
             lblmsg1.Visible = True
             Label1.Visible = True
-            If dtblredeepoints.Rows.Count > 0 AndAlso Not IsDBNull(dtblredeepoints.Rows(0)(0)) Then
+            If dtblredeempoints.Rows.Count > 0 AndAlso Not IsDBNull(dtblredeempoints.Rows(0)(0)) Then
                 ' Appends to the designer text, so this assumes fillgrid runs once per form
                 ' instance.
-                lblmsg1.Text = lblmsg1.Text & "  " & dtblredeepoints.Rows(0)(0)
+                lblmsg1.Text = lblmsg1.Text & "  " & dtblredeempoints.Rows(0)(0)
 
             Else
                 lblmsg1.Text = lblmsg1.Text & "0"
