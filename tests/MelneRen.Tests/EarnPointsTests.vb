@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Linq
 Imports MelneRen.My
 
-' J12: the member homepage's Earn Points, through the real screens, on the sample data
+' The member homepage's Earn Points, through the real screens, on the sample data
 ' (stubs/SqlServer/SampleData.sql): member 1 Ahmed Al Mansoori (card 4971000001, Gold = tier 2) and
 ' member 2 Rahul Sharma (card 4971000002, Silver = tier 1), shop 1 in city 1, market 1.
 ' Items: 1 Interior Emulsion and 2 Exterior Paint in litres (sizes 1 "1 Litre", 2 "4 Litre",

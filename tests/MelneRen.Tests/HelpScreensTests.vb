@@ -5,7 +5,7 @@ Imports System.Reflection
 Imports System.Text
 Imports MelneRen.My
 
-' J6 forgot password, J7 helpdesk, J8 Arabic terms, J15 customer service. The mails are read from
+' Forgot password, helpdesk, Arabic terms, customer service. The mails are read from
 ' the SMTP stand-in's output, a file named by SMTP_LOG (python3 -u -m aiosmtpd -n ... > file).
 Public Class HelpScreensTests
 

@@ -2,7 +2,7 @@ Imports System.Linq
 Imports System.Reflection
 Imports MelneRen.My
 
-' J9, J10, J11, J14, J16, J17: the member screens, driven from the login as a user goes, on
+' The member screens, driven from the login as a user goes, on
 ' members and t_Earnpointsmaster rows that each test inserts itself. Shop 1 of the sample data
 ' (country 1: code 971, 12-digit mobiles, cards 4971xxxxxx, AED; city 1 in market 1) and its
 ' PointVoucherMaster and Item_pointmaster_Tier rows are the program's setting here.
@@ -43,7 +43,7 @@ Public Class MemberTests
     End Function
 
     <Fact>
-    Sub J9_SearchFindsAMemberByCardAndByMobile()
+    Sub SearchFindsAMemberByCardAndByMobile()
         Member("4971500001", "971580000001", "Card Holder")
         Dim h = Home("4971500001")
         Assert.Equal({"Card Holder", "", "(AED)"}, {h.lblname.Text, h.validate.Text, h.lblcurrency.Text})
@@ -56,7 +56,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J9_SearchMessages()
+    Sub SearchMessages()
         Member("4971500002", "971580000002")
         Dim s = LogIn()
         Dim msg = Function(text As String)
@@ -76,7 +76,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J10_EnrolSavesTheMemberUnderTheNextCardAndOpensItsHomepage()
+    Sub EnrolSavesTheMemberUnderTheNextCardAndOpensItsHomepage()
         Sql("delete from t_MemberMaster where MM_Mobile='971580000010'")
         Dim last = Sql("select MM_CardNo from t_MemberMaster where MM_CardNo is not null").Rows.Cast(Of DataRow)().
             Max(Function(r) Val(Right(r(0), 6)))
@@ -105,7 +105,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J10_EnrolMessagesAndBack()
+    Sub EnrolMessagesAndBack()
         Member("4971500011", "971580000011")
         LogIn().btnnewenrol.PerformClick()
         Dim f = Shown(Of frmnewmember)()
@@ -128,7 +128,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J11_HomepageShowsTheMembersFigures()
+    Sub HomepageShowsTheMembersFigures()
         Dim mm = Member("4971500020", "971580000020", "Figure Member", 3, 4)
         Points(mm, 400, "E", 100, 0, expired:=100)  ' before the tier year
         Points(mm, 300, "E", 700, 700)
@@ -143,7 +143,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J11_VoucherFollowsPointVoucherMaster()
+    Sub VoucherFollowsPointVoucherMaster()
         Dim mm = Member("4971500021", "971580000021")
         Points(mm, 0, "E", 5000, 5000) ' today's: left out of the redeemable points
         Dim voucher = Function(value As Integer)
@@ -164,7 +164,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J14_HistoryShowsTheNewest25AtThisShopAndTheBalanceOfAll()
+    Sub HistoryShowsTheNewest25AtThisShopAndTheBalanceOfAll()
         Dim mm = Member("4971500030", "971580000030", "History Member")
         Points(mm, 0.5, "E", 1000, 1000, shop:=2)              ' another shop: balance only
         Points(mm, 1, "R", 0, -300, redeemed:=300)
@@ -185,7 +185,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J16_UpdateInfoBacksUpTheRowAndSavesTheFields()
+    Sub UpdateInfoBacksUpTheRowAndSavesTheFields()
         Dim mm = Member("4971500040", "971580000040", "Old Name")
         Sql("delete from t_MemberMasterBackup where MM_ID=@p0", mm)
         Home("4971500040").btnUpdateinfo.PerformClick()
@@ -234,7 +234,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J17_SalesReturnBooksNegativeRowsUnderOneTransaction()
+    Sub SalesReturnBooksNegativeRowsUnderOneTransaction()
         Dim r = SalesReturn("4971500050", "971580000050", 1000)
         Line(r, 0, "Interior Emulsion", "1 Litre", "2")          ' 10 a unit
         Raise(r.gdearn, "OnCellContentClick", New DataGridViewCellEventArgs(6, 0)) ' +
@@ -257,7 +257,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J17_SalesReturnMessages()
+    Sub SalesReturnMessages()
         Dim r = SalesReturn("4971500051", "971580000051", 100)
         Dim mm = Sql("select MM_ID from t_MemberMaster where MM_CardNo='4971500051'").Rows(0)(0)
         Dim msg = Function()
@@ -286,7 +286,7 @@ Public Class MemberTests
     End Sub
 
     <Fact>
-    Sub J17_EnteringASizeCellListsTheSizesOfThatRowsProduct()
+    Sub EnteringASizeCellListsTheSizesOfThatRowsProduct()
         Dim r = SalesReturn("4971500053", "971580000053", 100)
         Line(r, 0, "Interior Emulsion", "1 Litre", "1")
         Raise(r.gdearn, "OnCellContentClick", New DataGridViewCellEventArgs(6, 0))

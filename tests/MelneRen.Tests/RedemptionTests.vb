@@ -1,7 +1,7 @@
 Imports System.Linq
 Imports MelneRen.My
 
-' J13: homepage, Redeem Points, a voucher, OK, frmRedemptionconfirmations, Home. Each test puts the
+' Homepage, Redeem Points, a voucher, OK, frmRedemptionconfirmations, Home. Each test puts the
 ' sample data back as it found it: rows added after the test began are deleted and the member
 ' totals restored.
 Public Class RedemptionTests
